@@ -1,0 +1,57 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StartButton As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TreeViewContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RenameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExpandAllGroupsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CollapseAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GamePathDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ProfileLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RefreshToolbarButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents HelpToolbarButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrayIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents TrayContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ShowHideArmAIILauncherToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StartArmAIIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfileManagerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveUpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveDownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AddonDirDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents AddonsCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents FavoritesContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddFavoriteServerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OnlineCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents HostGameCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents ServerModsClearButton As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ModsMissingLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents GetPlayerListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AddAppDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ExtApps As System.Windows.Forms.TabPage
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TSPathButton As System.Windows.Forms.Button
+    Friend WithEvents TSChanPassBox As System.Windows.Forms.TextBox
+End Class
