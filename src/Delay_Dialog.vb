@@ -24,6 +24,10 @@ Public Class Delay_Dialog
 
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Public Sub New(ByVal Delay As Integer)
         InitializeComponent()
 

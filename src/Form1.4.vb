@@ -394,7 +394,7 @@ Partial Public Class Form1
         Update_StartString()
     End Sub
 
-    Public Sub StartButton_Click()
+    Public Sub StartButton_Click() Handles StartButton.Click
 
         savedata()
 
@@ -415,8 +415,8 @@ Partial Public Class Form1
         If DelayBox.Value > 0 Then
             ' The maximum is in milliseconds and each tick adds 100. For example, a 5 second delay
             ' gives 5000, reached after 50 ticks.
-            DelayForm.ProgressBar1.Maximum = DelayBox.Value * 1000
-            DelayForm.Show()
+            Delay_Dialog.ProgressBar1.Maximum = DelayBox.Value * 1000
+            Delay_Dialog.Show()
             DisplayTimer.Enabled = True
             ' The main form stays disabled until the timer launches the game, so a second start
             ' cannot be triggered.
@@ -448,15 +448,15 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub DisplayTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisplayTimer.Tick
-        DelayForm.ProgressBar1.Value = DelayForm.ProgressBar1.Value + 100
+        Delay_Dialog.ProgressBar1.Value = Delay_Dialog.ProgressBar1.Value + 100
         ' This shows the remaining time with one decimal. For example, a delay of 5 with progress
         ' 1200 shows "3.8 seconds".
-        DelayForm.Timelabel.Text = FormatNumber(DelayBox.Value - (DelayForm.ProgressBar1.Value / 1000), 1) & " seconds"
+        Delay_Dialog.Timelabel.Text = FormatNumber(DelayBox.Value - (Delay_Dialog.ProgressBar1.Value / 1000), 1) & " seconds"
         ' The launch happens only when the value lands exactly on Maximum.
-        If DelayForm.ProgressBar1.Value = DelayForm.ProgressBar1.Maximum Then
+        If Delay_Dialog.ProgressBar1.Value = Delay_Dialog.ProgressBar1.Maximum Then
             Me.Enabled = True
             DisplayTimer.Enabled = False
-            DelayForm.Close()
+            Delay_Dialog.Close()
             Dim armaprocess As New Process
             armaprocess.StartInfo.WorkingDirectory = gamepath
             If BetaCheck.Checked = True Then

@@ -218,11 +218,11 @@ Partial Public Class Form1
         Update_StartString()
     End Sub
 
-    Private Sub ProfileToolBarButton_Click()
+    Private Sub ProfileToolBarButton_Click() Handles ProfileToolBarButton.Click
         savedata()
 
-        If ProfileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            My.Settings.profilename = ProfileDialog.ProfileName
+        If Profile_Dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            My.Settings.profilename = Profile_Dialog.ProfileName
             ProfileLabel.Text = My.Settings.profilename
             loaddata()
         End If
@@ -262,29 +262,29 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        AboutBox1.Show()
+        AboutBox_Dialog.Show()
     End Sub
 
     Private Sub Downloader_FileDownloadSizeObtained(ByVal iFileSize As Long) Handles downloader.FileDownloadSizeObtained
-        DownloadStatusForm.StatusProgBar.Value = 0
-        DownloadStatusForm.StatusProgBar.Maximum = Convert.ToInt32(iFileSize)
+        DownloadStatus_Dialog.StatusProgBar.Value = 0
+        DownloadStatus_Dialog.StatusProgBar.Maximum = Convert.ToInt32(iFileSize)
     End Sub
     Private Sub Downloader_FileDownloadComplete() Handles downloader.FileDownloadComplete
-        DownloadStatusForm.StatusProgBar.Value = DownloadStatusForm.StatusProgBar.Maximum
+        DownloadStatus_Dialog.StatusProgBar.Value = DownloadStatus_Dialog.StatusProgBar.Maximum
         If MsgBox("File Download Complete. Install Now?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            DownloadStatusForm.StatusProgBar.Value = 0
+            DownloadStatus_Dialog.StatusProgBar.Value = 0
 
             Process.Start(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Updates\" & currentversion.Replace(".", "_") & ".msi")
             Me.Close()
         End If
-        DownloadStatusForm.Close()
+        DownloadStatus_Dialog.Close()
     End Sub
     Private Sub Downloader_FileDownloadFailed(ByVal ex As System.Exception) Handles downloader.FileDownloadFailed
         MsgBox("An error has occured during download: " & ex.Message)
-        DownloadStatusForm.Close()
+        DownloadStatus_Dialog.Close()
     End Sub
     Private Sub Downloader_AmountDownloadedChanged(ByVal iNewProgress As Long) Handles downloader.AmountDownloadedChanged
-        DownloadStatusForm.StatusProgBar.Value = Convert.ToInt32(iNewProgress)
+        DownloadStatus_Dialog.StatusProgBar.Value = Convert.ToInt32(iNewProgress)
         Application.DoEvents()
     End Sub
 
@@ -385,20 +385,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MultiplayerToolbarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        MultiplayerForm.Show()
+        Multiplayer_Form.Show()
     End Sub
 
     Private Sub AddFavoriteServerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddFavoriteServerToolStripMenuItem.Click
-        FavoritesDialog.DescriptionBox.Text = Nothing
-        FavoritesDialog.IPBox.Text = Nothing
-        FavoritesDialog.PortBox.Text = Nothing
-        FavoritesDialog.PasswordBox.Text = Nothing
+        Favorites_Dialog.DescriptionBox.Text = Nothing
+        Favorites_Dialog.IPBox.Text = Nothing
+        Favorites_Dialog.PortBox.Text = Nothing
+        Favorites_Dialog.PasswordBox.Text = Nothing
 
-        If FavoritesDialog.ShowDialog = DialogResult.OK Then
-            Dim item As ListViewItem = FavoritesList.Items.Add(FavoritesDialog.Description)
-            item.SubItems.Add(FavoritesDialog.IPAddress)
-            item.SubItems.Add(FavoritesDialog.Port)
-            item.SubItems.Add(FavoritesDialog.Password)
+        If Favorites_Dialog.ShowDialog = DialogResult.OK Then
+            Dim item As ListViewItem = FavoritesList.Items.Add(Favorites_Dialog.Description)
+            item.SubItems.Add(Favorites_Dialog.IPAddress)
+            item.SubItems.Add(Favorites_Dialog.Port)
+            item.SubItems.Add(Favorites_Dialog.Password)
             savefavoriteservers()
         End If
     End Sub
@@ -407,15 +407,15 @@ Partial Public Class Form1
         If FavoritesList.SelectedItems.Count > 0 Then
             Dim loc As Integer
             loc = FavoritesList.SelectedIndices(0)
-            FavoritesDialog.DescriptionBox.Text = FavoritesList.Items(loc).Text
-            FavoritesDialog.IPBox.Text = FavoritesList.Items(loc).SubItems(1).Text
-            FavoritesDialog.PortBox.Text = FavoritesList.Items(loc).SubItems(2).Text
-            FavoritesDialog.PasswordBox.Text = FavoritesList.Items(loc).SubItems(3).Text
-            If FavoritesDialog.ShowDialog = DialogResult.OK Then
-                FavoritesList.Items(loc).Text = FavoritesDialog.Description
-                FavoritesList.Items(loc).SubItems(1).Text = FavoritesDialog.IPAddress
-                FavoritesList.Items(loc).SubItems(2).Text = FavoritesDialog.Port
-                FavoritesList.Items(loc).SubItems(3).Text = FavoritesDialog.Password
+            Favorites_Dialog.DescriptionBox.Text = FavoritesList.Items(loc).Text
+            Favorites_Dialog.IPBox.Text = FavoritesList.Items(loc).SubItems(1).Text
+            Favorites_Dialog.PortBox.Text = FavoritesList.Items(loc).SubItems(2).Text
+            Favorites_Dialog.PasswordBox.Text = FavoritesList.Items(loc).SubItems(3).Text
+            If Favorites_Dialog.ShowDialog = DialogResult.OK Then
+                FavoritesList.Items(loc).Text = Favorites_Dialog.Description
+                FavoritesList.Items(loc).SubItems(1).Text = Favorites_Dialog.IPAddress
+                FavoritesList.Items(loc).SubItems(2).Text = Favorites_Dialog.Port
+                FavoritesList.Items(loc).SubItems(3).Text = Favorites_Dialog.Password
                 savefavoriteservers()
             End If
         Else : MsgBox("Nothing selected.")
@@ -433,7 +433,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ServerBrowserButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServerBrowserButton.Click
-        MultiplayerForm.Show()
+        Multiplayer_Form.Show()
     End Sub
 
     Private Sub OnlineCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineCheck.CheckedChanged
@@ -469,16 +469,16 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AddFavButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddFavButton.Click
-        FavoritesDialog.DescriptionBox.Text = Nothing
-        FavoritesDialog.IPBox.Text = Nothing
-        FavoritesDialog.PortBox.Text = Nothing
-        FavoritesDialog.PasswordBox.Text = Nothing
+        Favorites_Dialog.DescriptionBox.Text = Nothing
+        Favorites_Dialog.IPBox.Text = Nothing
+        Favorites_Dialog.PortBox.Text = Nothing
+        Favorites_Dialog.PasswordBox.Text = Nothing
 
-        If FavoritesDialog.ShowDialog = DialogResult.OK Then
-            Dim item As ListViewItem = FavoritesList.Items.Add(FavoritesDialog.Description)
-            item.SubItems.Add(FavoritesDialog.IPAddress)
-            item.SubItems.Add(FavoritesDialog.Port)
-            item.SubItems.Add(FavoritesDialog.Password)
+        If Favorites_Dialog.ShowDialog = DialogResult.OK Then
+            Dim item As ListViewItem = FavoritesList.Items.Add(Favorites_Dialog.Description)
+            item.SubItems.Add(Favorites_Dialog.IPAddress)
+            item.SubItems.Add(Favorites_Dialog.Port)
+            item.SubItems.Add(Favorites_Dialog.Password)
             savefavoriteservers()
         End If
     End Sub
@@ -487,15 +487,15 @@ Partial Public Class Form1
         If FavoritesList.SelectedItems.Count > 0 Then
             Dim loc As Integer
             loc = FavoritesList.SelectedIndices(0)
-            FavoritesDialog.DescriptionBox.Text = FavoritesList.Items(loc).Text
-            FavoritesDialog.IPBox.Text = FavoritesList.Items(loc).SubItems(1).Text
-            FavoritesDialog.PortBox.Text = FavoritesList.Items(loc).SubItems(2).Text
-            FavoritesDialog.PasswordBox.Text = FavoritesList.Items(loc).SubItems(3).Text
-            If FavoritesDialog.ShowDialog = DialogResult.OK Then
-                FavoritesList.Items(loc).Text = FavoritesDialog.Description
-                FavoritesList.Items(loc).SubItems(1).Text = FavoritesDialog.IPAddress
-                FavoritesList.Items(loc).SubItems(2).Text = FavoritesDialog.Port
-                FavoritesList.Items(loc).SubItems(3).Text = FavoritesDialog.Password
+            Favorites_Dialog.DescriptionBox.Text = FavoritesList.Items(loc).Text
+            Favorites_Dialog.IPBox.Text = FavoritesList.Items(loc).SubItems(1).Text
+            Favorites_Dialog.PortBox.Text = FavoritesList.Items(loc).SubItems(2).Text
+            Favorites_Dialog.PasswordBox.Text = FavoritesList.Items(loc).SubItems(3).Text
+            If Favorites_Dialog.ShowDialog = DialogResult.OK Then
+                FavoritesList.Items(loc).Text = Favorites_Dialog.Description
+                FavoritesList.Items(loc).SubItems(1).Text = Favorites_Dialog.IPAddress
+                FavoritesList.Items(loc).SubItems(2).Text = Favorites_Dialog.Port
+                FavoritesList.Items(loc).SubItems(3).Text = Favorites_Dialog.Password
                 savefavoriteservers()
             End If
         Else : MsgBox("Nothing selected.")

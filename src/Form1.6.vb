@@ -31,7 +31,7 @@ Partial Public Class Form1
             xml_playerslist = New XmlDocument
             xml_playerslist.Load(savepath & "\playerslist.xml")
             listofplayers = xml_playerslist.SelectNodes("/hlsw/serverstatus/players/player")
-            PlayersListForm.PlayerListView.Items.Clear()
+            PlayersList_Form.PlayerListView.Items.Clear()
             modelpath = Nothing '// clean old values
             For Each player In listofplayers
                 curplayer = player.ChildNodes.Item(0).InnerText
@@ -42,16 +42,16 @@ Partial Public Class Form1
                 ping = player.ChildNodes.Item(player.ChildNodes.Count - 1).InnerText
                 If Not curplayer = Nothing Then '//Don't list blank spots
                     If Not modelpath = Nothing Then
-                        lvi = PlayersListForm.PlayerListView.Items.Add((curplayer) & " [" & modelpath & "]")
+                        lvi = PlayersList_Form.PlayerListView.Items.Add((curplayer) & " [" & modelpath & "]")
                     Else
-                        lvi = PlayersListForm.PlayerListView.Items.Add((curplayer))
+                        lvi = PlayersList_Form.PlayerListView.Items.Add((curplayer))
                     End If
                     lvi.SubItems.Add(ping)
                     lvi.SubItems.Add(score)
                 End If
             Next
-            PlayersListForm.Text = "Player List - " & FavoritesList.SelectedItems.Item(0).Text
-            PlayersListForm.Show()
+            PlayersList_Form.Text = "Player List - " & FavoritesList.SelectedItems.Item(0).Text
+            PlayersList_Form.Show()
         Else
             MsgBox("No server selected.")
         End If
@@ -173,12 +173,12 @@ Partial Public Class Form1
             If MsgBox("Version " & currentversion & " available. Download?", MsgBoxStyle.YesNo, "Update Available") = MsgBoxResult.Yes Then
                 ''// download file
                 Try
-                    DownloadStatusForm.Show()
+                    DownloadStatus_Dialog.Show()
                     downloader = New WebFileDownloader()
                     downloader.DownloadFileWithProgress("http://download.example/software/arma2launcher/versions/" & currentversion.Replace(".", "_") & ".msi", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Updates\" & (currentversion.Replace(".", "_") & ".msi"))
                 Catch ex As Exception
                     MessageBox.Show("Error: " & ex.Message)
-                    DownloadStatusForm.Close()
+                    DownloadStatus_Dialog.Close()
                 End Try
             End If
         End If
@@ -204,8 +204,8 @@ Partial Public Class Form1
         Else
             gameexe = gamepath & "\arma2.exe"
         End If
-        If ShortcutDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            shortcutdesktopret = CreateShortCutOnDesktop(ShortcutDialog.ShortCutLocBox.Text, ShortcutDialog.ShortcutNameBox.Text, gameexe, modstring, gamepath)
+        If Shortcut_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            shortcutdesktopret = CreateShortCutOnDesktop(Shortcut_Dialog.ShortCutLocBox.Text, Shortcut_Dialog.ShortcutNameBox.Text, gameexe, modstring, gamepath)
         End If
     End Sub
 #End Region

@@ -11,7 +11,7 @@ Partial Public Class Main_Form
     ''' runs, and only then the game starts. Cancelling the delay leaves the helpers already
     ''' running.
     ''' </summary>
-    Public Sub StartButton_Click()
+    Public Sub StartButton_Click() Handles StartButton.Click
         Savedata()
         For Each LI As ListViewItem In ExtApps_lv.Items
             Dim externalprogram As Process = New Process

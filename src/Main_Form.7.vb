@@ -250,8 +250,6 @@ Partial Public Class Main_Form
 
 #Region "Auto Scrolling"
 
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, _
-        ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Object) As Integer
 
     Private Sub tmrLVScroll_Tick(ByVal sender As Object, _
         ByVal e As System.EventArgs) Handles tmrlvscroll.Tick

@@ -30,14 +30,14 @@ Public Class ProfileDialog
 	End Sub
 
 	Private Sub NewButton_Click(sender As System.Object, e As System.EventArgs) Handles NewButton.Click
-		ProfileNameDialog.Text = "New Profile"
-		ProfileNameDialog.NameBox.Clear()
-	If ProfileNameDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+		ProfileName_Dialog.Text = "New Profile"
+		ProfileName_Dialog.NameBox.Clear()
+	If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 			' A name already in the list is ignored, with no folder created, so each name appears
 			' once.
-			If Not ProfilesBox.Items.Contains(ProfileNameDialog.NameProp) Then
-				ProfilesBox.Items.Add(ProfileNameDialog.NameProp)
-				My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileNameDialog.NameProp)
+			If Not ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) Then
+				ProfilesBox.Items.Add(ProfileName_Dialog.NameProp)
+				My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileName_Dialog.NameProp)
 			End If
 		End If
 	End Sub
@@ -87,30 +87,30 @@ Public Class ProfileDialog
 
 	Private Sub RenameButton_Click(sender As System.Object, e As System.EventArgs) Handles RenameButton.Click
 		If ProfilesBox.SelectedItems.Count > 0 Then
-			ProfileNameDialog.NameBox.Text = ProfilesBox.SelectedItem
+			ProfileName_Dialog.NameBox.Text = ProfilesBox.SelectedItem
 		End If
-		If ProfileNameDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-			If Not ProfilesBox.Items.Contains(ProfileNameDialog.NameProp) Then
+		If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+			If Not ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) Then
 				' RenameDirectory takes only the new folder name, not a full path.
-				My.Computer.FileSystem.RenameDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfilesBox.Items(ProfilesBox.SelectedIndex), ProfileNameDialog.NameProp)
+				My.Computer.FileSystem.RenameDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfilesBox.Items(ProfilesBox.SelectedIndex), ProfileName_Dialog.NameProp)
 				' The item is replaced in place so it keeps its position in the list.
-				ProfilesBox.Items(ProfilesBox.SelectedIndex) = ProfileNameDialog.NameProp
+				ProfilesBox.Items(ProfilesBox.SelectedIndex) = ProfileName_Dialog.NameProp
 			End If
 		End If
 	End Sub
 
 	Private Sub DuplicateButton_Click(sender As System.Object, e As System.EventArgs) Handles DuplicateButton.Click
-		ProfileNameDialog.NameBox.Clear()
+		ProfileName_Dialog.NameBox.Clear()
 		If ProfilesBox.SelectedItems.Count > 0 Then
-			If ProfileNameDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-				If Not ProfilesBox.Items.Contains(ProfileNameDialog.NameProp) Then
+			If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+				If Not ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) Then
 					Dim sourcePath, destPath As String
 					sourcePath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfilesBox.Items(ProfilesBox.SelectedIndex)
-					destPath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileNameDialog.NameProp
+					destPath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileName_Dialog.NameProp
 					' Overwrite stays False, so files already at the destination are kept and only
 					' missing ones are added.
 					CopyDirectory(sourcePath, destPath)
-					ProfilesBox.Items.Add(ProfileNameDialog.NameProp)
+					ProfilesBox.Items.Add(ProfileName_Dialog.NameProp)
 				End If
 			End If
 		End If
