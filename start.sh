@@ -1,0 +1,5 @@
+#!/usr/bin/env bash
+# Builds the launcher when needed and opens its main window under Mono on the current X display.
+cd "$(dirname "$0")"
+dotnet build src/ARMA2Launcher.vbproj -v q -nologo >/dev/null || exit 1
+MONO_IOMAP=all exec mono src/bin/Debug/net48/ARMA2Launcher.exe "$@"

@@ -1,0 +1,42 @@
+''' <summary>
+''' Answers the modal dialogs that open while it is alive, one answer each, in order: a Windows
+''' Forms timer ticks inside the modal loop, finds the open modal form and closes it with the next
+''' result (or hands it to the next action, which fills and closes it).
+''' </summary>
+Public NotInheritable Class Dialogs
+    Implements IDisposable
+
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private WithEvents ticker As New Timer With {.Interval = 150}
+    Public ReadOnly Seen As New List(Of Form)
+
+    Public Sub New(ParamArray results() As DialogResult)
+        For Each result In results
+            Dim r = result
+            answers.Enqueue(Sub(f) f.DialogResult = r)
+        Next
+        ticker.Start()
+    End Sub
+
+    Public Sub New(ParamArray actions() As Action(Of Form))
+        For Each act In actions
+            answers.Enqueue(act)
+        Next
+        ticker.Start()
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs) Handles ticker.Tick
+        Dim open = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f))
+        If open Is Nothing Then Return
+        Seen.Add(open)
+        If answers.Count = 0 Then
+            open.DialogResult = DialogResult.Cancel
+        Else
+            answers.Dequeue()(open)
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ticker.Dispose()
+    End Sub
+End Class
