@@ -94,6 +94,8 @@ Partial Public Class Main_Form
             End Select
             gamestart.StartInfo.Arguments = modstring
         End If
+        ' A missing executable path has been reported above; there is nothing to start.
+        If gamestart.StartInfo.FileName = String.Empty Then Exit Sub
         gamestart.Start()
         ' Index 0 leaves the window as it is.
         If GameStartCombo.SelectedIndex = 1 Then
@@ -125,7 +127,7 @@ Partial Public Class Main_Form
             ' one before last is treated as the previous version.
             Dim directori As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Example Studio\ArmA II Launcher", FileIO.SearchOption.SearchTopLevelOnly)
             If directori.Count > 1 Then
-                Dim latestversion As String = directori(directori.Count - 2).Remove(0, directori(directori.Count - 2).LastIndexOf("\") + 1)
+                Dim latestversion As String = directori(directori.Count - 2).Remove(0, directori(directori.Count - 2).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                 If CInt(latestversion.Replace(".", "")) >= 1210 Then
                     ' When the version is below the threshold, nothing is created here. The
                     ' profile check below then creates Profiles\Default.
@@ -135,7 +137,7 @@ Partial Public Class Main_Form
                         Dim direct As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles", FileIO.SearchOption.SearchTopLevelOnly)
                         ' The first copied profile folder becomes the active one, for example
                         ' "...\Profiles\Main" gives "Main".
-                        Dim parts As String() = direct(0).Split("\"c)
+                        Dim parts As String() = direct(0).Split(IO.Path.DirectorySeparatorChar)
                         Dim pnr As Integer = parts.Length
                         My.Settings.profilename = parts(pnr - 1)
                     Else

@@ -110,7 +110,7 @@ Partial Public Class Main_Form
                 For direc_coll_i As Integer = 0 To direc_coll_ub - 1
                     ' Only the last path segment is shown. For example, "...\Profiles\Default"
                     ' becomes "Default".
-                    ProfileToolBarButton.DropDownItems.Add(direc_coll.Item(direc_coll_i).Remove(0, direc_coll.Item(direc_coll_i).LastIndexOf("\") + 1))
+                    ProfileToolBarButton.DropDownItems.Add(direc_coll.Item(direc_coll_i).Remove(0, direc_coll.Item(direc_coll_i).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
                 Next
             Else
                 My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\Default")

@@ -628,7 +628,7 @@ Partial Public Class Main_Form
             'Since the dropped objects are folders, strip off the directory and add to final path e.i. come from C:\temp\temp2 will add temp2 instead of just temp
             If Path.GetExtension(diropen(0)) = Nothing Then
                 For Each adddir In diropen
-                    Dim thisdir() As String = adddir.Split("\")
+                    Dim thisdir() As String = adddir.Split(IO.Path.DirectorySeparatorChar)
                     ' Only the last path segment is kept. "C:\temp\temp2" is copied to destdir &
                     ' "\temp2".
                     Dim finaldir As String = thisdir(thisdir.Length - 1)

@@ -140,7 +140,7 @@ Partial Public Class Main_Form
             Dim myFolders As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\ArmA 2 Other Profiles")
             If myFolders.Count > 0 Then
                 For Each Folder In myFolders
-                    ProfileCombo.Items.Add(UrlDecode(Folder).Remove(0, Folder.LastIndexOf("\") + 1))
+                    ProfileCombo.Items.Add(UrlDecode(Folder).Remove(0, Folder.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
                 Next
             End If
         End If

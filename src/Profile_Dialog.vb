@@ -66,7 +66,7 @@ Public Class Profile_Dialog
                 Dim i As Integer
                 For i = 0 To count - 1
                     ' Keeps only the last path segment, e.g. "...\Profiles\Alpha" becomes "Alpha".
-                    ProfilesBox.Items.Add(folders(i).Remove(0, folders(i).LastIndexOf("\") + 1))
+                    ProfilesBox.Items.Add(folders(i).Remove(0, folders(i).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
                 Next
                 ' If the saved name is not listed, nothing ends up selected.
                 ProfilesBox.SelectedItem = My.Settings.profilename

@@ -1,4 +1,6 @@
-''' <summary>Gives each test a fresh per-user data folder of its own.</summary>
+Imports ARMA2_Launcher
+
+''' <summary>Fresh folders, game stand-ins and a started main form for each test.</summary>
 Public Module Scratch
     ''' <summary>
     ''' Points ApplicationData at a new folder and returns the program's data folder in it. In the
@@ -7,9 +9,73 @@ Public Module Scratch
     ''' which a real run creates, is made here so that the start-up finds it as it would.
     ''' </summary>
     Public Function FreshUserData() As String
-        Dim root = Path.Combine(Path.GetTempPath(), "a2l-tests", Guid.NewGuid().ToString("N"))
+        Dim root = NewFolder()
         Directory.CreateDirectory(Path.Combine(root, "Example Studio", "ArmA II Launcher"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", root)
         Return My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
     End Function
+
+    Public Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "a2l-tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>Puts the game stand-in into the folder under the given name and returns its path.</summary>
+    Public Function GameExe(folder As String, name As String) As String
+        Dim exe = Path.Combine(folder, name)
+        Directory.CreateDirectory(Path.GetDirectoryName(exe))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "game.exe"), exe)
+        Return exe
+    End Function
+
+    ''' <summary>The stand-in's record of its starts in that folder (name, working folder, arguments), after waiting for the count.</summary>
+    Public Function Launches(folder As String, count As Integer) As List(Of String())
+        Dim log = Path.Combine(folder, "game.log")
+        Dim lines As New List(Of String())
+        For i = 1 To 100
+            If File.Exists(log) Then lines = File.ReadAllLines(log).Select(Function(l) l.Split(ControlChars.Tab)).ToList()
+            If lines.Count >= count Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return lines
+    End Function
+
+    ''' <summary>Opens the program's main form on a new data folder (first run, both questions answered No), then sets the game paths and refreshes.</summary>
+    Public Function OpenMain(Optional a2exe As String = "", Optional oaexe As String = "") As Main_Form
+        CloseMain()
+        FreshUserData()
+        Dim form = ARMA2_Launcher.My.MyProject.Forms.Main_Form
+        Using New Dialogs(DialogResult.No, DialogResult.No)
+            form.Show()
+            Application.DoEvents()
+        End Using
+        form.a2exepath = a2exe
+        form.A2Path_tb.Text = a2exe
+        form.oaexepath = oaexe
+        form.OAPath_tb.Text = oaexe
+        form.RefreshToolbarButton.PerformClick()
+        Return form
+    End Function
+
+    ''' <summary>Opens the main form again on the current data folder, as a later start does.</summary>
+    Public Function Reopen() As Main_Form
+        CloseMain()
+        Dim form = ARMA2_Launcher.My.MyProject.Forms.Main_Form
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Public Sub CloseMain()
+        Dim open = ARMA2_Launcher.My.MyProject.Forms.m_Main_Form
+        If open IsNot Nothing AndAlso Not open.IsDisposed Then open.Close()
+    End Sub
+End Module
+
+''' <summary>Raises an event of a control as Windows Forms does, through its On... method.</summary>
+Public Module Events
+    Public Sub Raise(target As Object, onMethod As String, args As EventArgs)
+        target.GetType().GetMethod(onMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, {args})
+    End Sub
 End Module

@@ -4,6 +4,7 @@ Public Class StartupTests
     ''' <summary>J1: the first run asks its two questions and creates the Default profile; the next run asks nothing.</summary>
     <Fact>
     Public Sub FirstRunCreatesDefaultProfileAndLaterRunsAskNothing()
+        CloseMain()
         Dim data = Scratch.FreshUserData()
         Dim form = ARMA2_Launcher.My.MyProject.Forms.Main_Form
         Using answers As New Dialogs(DialogResult.No, DialogResult.No)
@@ -14,16 +15,13 @@ Public Class StartupTests
         Assert.True(File.Exists(Path.Combine(data, "Profiles", "Default", "LaunchOptions.xml")))
         Assert.EndsWith(" - v1.3.0.0", form.Text)
         Assert.Equal("Default", form.ProfileLabel.Text)
-        form.Close()
 
-        Dim again = ARMA2_Launcher.My.MyProject.Forms.Main_Form
-        Assert.NotSame(form, again)
         Using answers As New Dialogs(New DialogResult() {})
-            again.Show()
-            Application.DoEvents()
+            Dim again = Reopen()
+            Assert.NotSame(form, again)
             Assert.Empty(answers.Seen)
+            Assert.Equal("Default", again.ProfileLabel.Text)
         End Using
-        Assert.Equal("Default", again.ProfileLabel.Text)
-        again.Close()
+        CloseMain()
     End Sub
 End Class
