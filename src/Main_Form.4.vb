@@ -283,14 +283,14 @@ Partial Public Class Main_Form
     End Sub
 
     ''' <summary>
-    ''' AddonsList mirrors the visible library. Its item keys are full paths and its Tag is the path
-    ''' passed to the game.
+    ''' AddonsList mirrors the visible library. Its item keys are the display names, which the tree
+    ''' and the server mods look up, and its Tag is the full path.
     ''' </summary>
     Private Sub RefreshAddonList()
         AddonsList.Items.Clear()
         For Each item As ListViewItem In VisibleAddons_lv.Items
             Dim alvItem As ListViewItem = AddonsList.Items.Add(item.Text)
-            alvItem.Name = item.Name
+            alvItem.Name = item.Text
             alvItem.Tag = item.Tag
             alvItem.ToolTipText = item.Tag
         Next
