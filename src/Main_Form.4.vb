@@ -95,14 +95,14 @@ Partial Public Class Main_Form
                                             ' "c:\arma 2\@cba" adds "@cba". The trailing "\" keeps
                                             ' a sibling such as "c:\arma 2 extra\@x" from
                                             ' matching.
-                                            If taddon.Tag.ToString.ToLower.StartsWith(IO.Path.GetDirectoryName(A2Path_tb.Text).ToLower + "\") Then
+                                            If taddon.Tag.ToString.ToLower.StartsWith(IO.Path.GetDirectoryName(A2Path_tb.Text).ToLower + IO.Path.DirectorySeparatorChar) Then
                                                 modstring += vitem.Text + ";"
                                             Else
                                                 modstring += vitem.Tag & ";"
                                             End If
                                             modcount = modcount + 1
                                         Case 1, 2
-                                            If taddon.Tag.ToString.ToLower.StartsWith(IO.Path.GetDirectoryName(OAPath_tb.Text).ToLower + "\") Then
+                                            If taddon.Tag.ToString.ToLower.StartsWith(IO.Path.GetDirectoryName(OAPath_tb.Text).ToLower + IO.Path.DirectorySeparatorChar) Then
                                                 modstring += vitem.Text + ";"
                                             Else
                                                 modstring += vitem.Tag & ";"
@@ -188,7 +188,7 @@ Partial Public Class Main_Form
                 For Each dirx As String In My.Computer.FileSystem.GetDirectories(a2dirpath, FileIO.SearchOption.SearchAllSubDirectories)
                     ' Lower case makes the keys, prefix tests and name filters case-insensitive.
                     Dim dir As String = dirx.ToLower
-                    If dir.EndsWith("\addons") And Not dir.EndsWith("\.rsync\.pack\addons") Then
+                    If dir.EndsWith(IO.Path.DirectorySeparatorChar & "addons") And Not dir.EndsWith(IO.Path.Combine(".rsync", ".pack", "addons")) Then
                         dir = IO.Path.GetDirectoryName(dir)
                         ' A folder that equals the root itself, the game's own root\addons, fails
                         ' this length test and is skipped. Example: root "c:\arma2" and parent
@@ -222,7 +222,7 @@ Partial Public Class Main_Form
             If My.Computer.FileSystem.DirectoryExists(IO.Path.GetDirectoryName(oaexepath)) Then
                 For Each dirx As String In My.Computer.FileSystem.GetDirectories(IO.Path.GetDirectoryName(oaexepath), FileIO.SearchOption.SearchAllSubDirectories)
                     Dim dir As String = dirx.ToLower
-                    If dir.EndsWith("\addons") And Not dir.EndsWith("\.rsync\.pack\addons") Then
+                    If dir.EndsWith(IO.Path.DirectorySeparatorChar & "addons") And Not dir.EndsWith(IO.Path.Combine(".rsync", ".pack", "addons")) Then
                         dir = IO.Path.GetDirectoryName(dir)
                         If dir.Length > IO.Path.GetDirectoryName(oaexepath).Length Then
                             Dim adpth As String = dir.Remove(0, IO.Path.GetDirectoryName(oaexepath).Length + 1)
@@ -248,7 +248,7 @@ Partial Public Class Main_Form
             If My.Computer.FileSystem.DirectoryExists(dirx) Then
                 For Each dirstr As String In My.Computer.FileSystem.GetDirectories(dirx, FileIO.SearchOption.SearchAllSubDirectories)
                     Dim dir As String = dirstr.ToLower
-                    If dir.EndsWith("\addons") And Not dir.EndsWith("\.rsync\.pack\addons") Then
+                    If dir.EndsWith(IO.Path.DirectorySeparatorChar & "addons") And Not dir.EndsWith(IO.Path.Combine(".rsync", ".pack", "addons")) Then
                         dir = IO.Path.GetDirectoryName(dir)
                         ' Manually added folders have no game root to strip, so only the folder
                         ' name is shown.

@@ -29,11 +29,10 @@ Public NotInheritable Class Dialogs
         Dim open = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f))
         If open Is Nothing Then Return
         Seen.Add(open)
-        If answers.Count = 0 Then
-            open.DialogResult = DialogResult.Cancel
-        Else
-            answers.Dequeue()(open)
-        End If
+        Dim answer As Action(Of Form) = If(answers.Count = 0, Sub(f) f.DialogResult = DialogResult.Cancel, answers.Dequeue())
+        ' Posted, not called: an answer that opens another dialog must leave this tick first, since
+        ' a timer does not tick again inside its own handler.
+        open.BeginInvoke(answer, open)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -9,6 +9,8 @@ Public Module Scratch
     ''' which a real run creates, is made here so that the start-up finds it as it would.
     ''' </summary>
     Public Function FreshUserData() As String
+        ' Background workers report back on the window's thread, as under Application.Run.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim root = NewFolder()
         Directory.CreateDirectory(Path.Combine(root, "Example Studio", "ArmA II Launcher"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", root)
@@ -77,5 +79,16 @@ End Module
 Public Module Events
     Public Sub Raise(target As Object, onMethod As String, args As EventArgs)
         target.GetType().GetMethod(onMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, {args})
+    End Sub
+End Module
+
+Public Module Waiting
+    ''' <summary>Lets the window's messages and background workers run until the condition holds (at most ten seconds).</summary>
+    Public Sub Pump(condition As Func(Of Boolean))
+        For i = 1 To 200
+            Application.DoEvents()
+            If condition() Then Return
+            Threading.Thread.Sleep(50)
+        Next
     End Sub
 End Module

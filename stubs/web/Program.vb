@@ -38,7 +38,7 @@ Module Program
             Dim server = Servers.Load().FirstOrDefault(Function(s) s.Address = path.Substring(query.Length))
             If server Is Nothing Then Return Nothing
             Dim players = server.Players.Select(Function(p) New XElement("player",
-                p.Zip(If(p.Length = 4, {"name", "clan", "score", "deaths"}, {"name", "score", "deaths"}), Function(value, name) New XElement(name, value))))
+                p.Zip(If(p.Length = 4, {"name", "clan", "deaths", "score"}, {"name", "deaths", "score"}), Function(value, name) New XElement(name, value))))
             Dim status As New XElement("hlsw", New XElement("serverstatus",
                 New XElement("rules", server.Fields.Select(Function(f) New XElement("rule", New XAttribute("key", f.Key), f.Value))),
                 New XElement("players", players)))
