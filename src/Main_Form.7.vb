@@ -184,7 +184,8 @@ Partial Public Class Main_Form
 
     Public Sub UpdateAutoCheck()
         Try
-
+            ' DownloadFile does not create a missing target folder on every platform.
+            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\Updates")
             My.Computer.Network.DownloadFile("http://download.example/software/arma2launcher/currentversion.cvf", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\Updates\currentversion.cvf")
             currentversion = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\Updates\currentversion.cvf")
             My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\Updates\currentversion.cvf")

@@ -27,11 +27,11 @@ Public Class WebFileDownloader
                     End While
                 End Using
             End Using
-            RaiseEvent FileDownloadComplete()
-            Return True
         Catch ex As Exception
             RaiseEvent FileDownloadFailed(ex)
             Return False
         End Try
+        RaiseEvent FileDownloadComplete()
+        Return True
     End Function
 End Class
