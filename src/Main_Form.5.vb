@@ -196,7 +196,7 @@ Partial Public Class Main_Form
         Else
             Dim ParentNode As TreeNode = AddonGroupTree.SelectedNode.Parent
             If AddonGroupTree.SelectedNode.Index > 0 Then
-                AddonGroupTree.Nodes.Remove(AddonGroupTree.SelectedNode)
+                AddonGroupTree.SelectedNode.Remove()
                 ParentNode.Nodes.Insert(newNodeIndex - 1, newNode)
                 AddonGroupTree.SelectedNode = ParentNode.Nodes(newNodeIndex - 1)
             End If
@@ -225,7 +225,7 @@ Partial Public Class Main_Form
         Else
             Dim ParentNode As TreeNode = AddonGroupTree.SelectedNode.Parent
             If AddonGroupTree.SelectedNode.Index < ParentNode.Nodes.Count - 1 Then
-                AddonGroupTree.Nodes.Remove(AddonGroupTree.SelectedNode)
+                AddonGroupTree.SelectedNode.Remove()
                 ParentNode.Nodes.Insert(newNodeIndex + 1, newNode)
                 AddonGroupTree.SelectedNode = ParentNode.Nodes(newNodeIndex + 1)
             End If
