@@ -124,8 +124,8 @@ Partial Public Class Main_Form
         If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles") = False Then ' If no Profiles yet.
             Dim yesno As MsgBoxResult
             ' Each subfolder is taken to be one launcher version. At least two are needed, and the
-            ' one before last is treated as the previous version.
-            Dim directori As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Example Studio\ArmA II Launcher", FileIO.SearchOption.SearchTopLevelOnly)
+            ' one before last in name order is treated as the previous version.
+            Dim directori As New ReadOnlyCollection(Of String)(My.Computer.FileSystem.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Example Studio\ArmA II Launcher", FileIO.SearchOption.SearchTopLevelOnly).OrderBy(Function(d) d).ToList())
             If directori.Count > 1 Then
                 Dim latestversion As String = directori(directori.Count - 2).Remove(0, directori(directori.Count - 2).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                 If CInt(latestversion.Replace(".", "")) >= 1210 Then

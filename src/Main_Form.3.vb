@@ -405,7 +405,7 @@ Partial Public Class Main_Form
                 Dim element As XmlElement = doc.DocumentElement
                 .a2exepath = Load_Option(element, "A2Path")
                 .A2Path_tb.Text = .a2exepath
-                If My.Computer.FileSystem.DirectoryExists(.a2dirpath) Then
+                If .a2exepath <> String.Empty Then
                     .a2dirpath = Path.GetDirectoryName(.a2exepath)
                 End If
                 .a2betapath = Load_Option(element, "A2BetaPath")

@@ -96,6 +96,11 @@ Public Class Profile_Dialog
                 ' Takes the new name only, not a path; the folder is renamed before the entry, so
                 ' a failure keeps the old name listed.
                 My.Computer.FileSystem.RenameDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfilesBox.Items(ProfilesBox.SelectedIndex), ProfileName_Dialog.NameProp)
+                ' The current profile's data is saved under its new name from now on.
+                If ProfilesBox.Items(ProfilesBox.SelectedIndex) = My.Settings.profilename Then
+                    My.Settings.profilename = ProfileName_Dialog.NameProp
+                    Main_Form.savepath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & My.Settings.profilename
+                End If
                 ProfilesBox.Items(ProfilesBox.SelectedIndex) = ProfileName_Dialog.NameProp
             End If
         End If

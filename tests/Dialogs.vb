@@ -9,6 +9,7 @@ Public NotInheritable Class Dialogs
     Private ReadOnly answers As New Queue(Of Action(Of Form))
     Private WithEvents ticker As New Timer With {.Interval = 150}
     Public ReadOnly Seen As New List(Of Form)
+    Private ReadOnly showing As New HashSet(Of Form)
 
     Public Sub New(ParamArray results() As DialogResult)
         For Each result In results
@@ -26,8 +27,11 @@ Public NotInheritable Class Dialogs
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs) Handles ticker.Tick
-        Dim open = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f))
+        Dim open = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not showing.Contains(f))
         If open Is Nothing Then Return
+        ' A default instance that is shown again is a new dialog to answer.
+        showing.Add(open)
+        AddHandler open.FormClosed, Sub() showing.Remove(open)
         Seen.Add(open)
         Dim answer As Action(Of Form) = If(answers.Count = 0, Sub(f) f.DialogResult = DialogResult.Cancel, answers.Dequeue())
         ' Posted, not called: an answer that opens another dialog must leave this tick first, since

@@ -69,9 +69,13 @@ Public Module Scratch
         Return form
     End Function
 
+    ''' <summary>Closes the main form and every other window a test left open.</summary>
     Public Sub CloseMain()
-        Dim open = ARMA2_Launcher.My.MyProject.Forms.m_Main_Form
-        If open IsNot Nothing AndAlso Not open.IsDisposed Then open.Close()
+        For Each open In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+            open.Close()
+        Next
+        Dim main = ARMA2_Launcher.My.MyProject.Forms.m_Main_Form
+        If main IsNot Nothing AndAlso Not main.IsDisposed Then main.Close()
     End Sub
 End Module
 

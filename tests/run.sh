@@ -21,7 +21,7 @@ web=$!
 trap 'kill $web' EXIT
 export http_proxy=http://127.0.0.1:$port
 out=$(mktemp)
-timeout 1500 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$bin/xunit.console.exe" "$bin/ARMA2Launcher.Tests.dll" -parallel none 2>&1 | tee "$out"
+timeout 1500 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$bin/xunit.console.exe" "$bin/ARMA2Launcher.Tests.dll" -parallel none "$@" 2>&1 | tee "$out"
 code=${PIPESTATUS[0]}
 line=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$out" | tail -1)
 [ -n "$line" ] || { echo "0 passed, 1 failed"; exit 1; }
