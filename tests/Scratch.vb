@@ -76,6 +76,13 @@ Public Module Scratch
         Next
         Dim main = ARMA2_Launcher.My.MyProject.Forms.m_Main_Form
         If main IsNot Nothing AndAlso Not main.IsDisposed Then main.Close()
+        ' Dialogs shown modally stay undisposed; left to the finalizer, Mono's Windows Forms fail on
+        ' them while the test domain unloads, so they are disposed here and the rest finalized now.
+        For Each field In GetType(ARMA2_Launcher.My.MyProject.MyForms).GetFields().Where(Function(f) f.Name.StartsWith("m_"))
+            TryCast(field.GetValue(ARMA2_Launcher.My.MyProject.Forms), Form)?.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 End Module
 
