@@ -134,8 +134,8 @@ Partial Public Class Main_Form
                     yesno = MsgBox("Migrate profiles from previous version? (v" & latestversion & ")", MsgBoxStyle.YesNo)
                     If yesno = MsgBoxResult.Yes Then
                         My.Computer.FileSystem.CopyDirectory(directori(directori.Count - 2) & "\Profiles", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles")
-                        Dim direct As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles", FileIO.SearchOption.SearchTopLevelOnly)
-                        ' The first copied profile folder becomes the active one, for example
+                        Dim direct As New ReadOnlyCollection(Of String)(My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles", FileIO.SearchOption.SearchTopLevelOnly).OrderBy(Function(d) d).ToList())
+                        ' The first copied profile folder in name order becomes the active one, for example
                         ' "...\Profiles\Main" gives "Main".
                         Dim parts As String() = direct(0).Split(IO.Path.DirectorySeparatorChar)
                         Dim pnr As Integer = parts.Length
@@ -151,9 +151,9 @@ Partial Public Class Main_Form
                 My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\Default")
             End If
         End If
-        ' A saved profile name whose folder is gone falls back to Default. CreateDirectory also
-        ' creates the Profiles parent if needed.
-        If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & My.Settings.profilename) = False Then ' If profile folder doesn't exist.
+        ' A saved profile name that is empty or whose folder is gone falls back to Default.
+        ' CreateDirectory also creates the Profiles parent if needed.
+        If My.Settings.profilename = String.Empty OrElse My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & My.Settings.profilename) = False Then ' If profile folder doesn't exist.
             My.Settings.profilename = "Default"
             If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & My.Settings.profilename) = False Then
                 My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & My.Settings.profilename)

@@ -198,13 +198,14 @@ Partial Public Class Main_Form
                             ' to the root. Example: "c:\arma2\mods\@x" gives "mods\@x".
                             Dim adpth As String = dir.Remove(0, a2dirpath.Length + 1)
                             If Not adpth = Nothing And Not adpth = "beta" And Not adpth = "arma 2" Then
-                                ' The key is the full lowercased path. An addon already in either
+                                ' The key is the full lowercased path; the Tag keeps the path's real
+                                ' case, as the disk has it. An addon already in either
                                 ' list, hidden ones included, is not added again, so a rescan does
                                 ' not bring hidden addons back.
                                 If VisibleAddons_lv.Items.ContainsKey(dir) = False And HiddenAddons_lv.Items.ContainsKey(dir) = False Then
                                     Dim item As ListViewItem = VisibleAddons_lv.Items.Add(adpth) 'add the display name  
                                     item.Name = dir
-                                    item.Tag = dir
+                                    item.Tag = IO.Path.GetDirectoryName(dirx)
                                     item.SubItems.Add(IO.Path.GetDirectoryName(dir))
                                     item.ToolTipText = item.Tag
                                 End If
@@ -230,7 +231,7 @@ Partial Public Class Main_Form
                                 If VisibleAddons_lv.Items.ContainsKey(dir) = False And HiddenAddons_lv.Items.ContainsKey(dir) = False Then
                                     Dim item As ListViewItem = VisibleAddons_lv.Items.Add(adpth) 'add the display name  
                                     item.Name = dir
-                                    item.Tag = dir
+                                    item.Tag = IO.Path.GetDirectoryName(dirx)
                                     item.SubItems.Add(IO.Path.GetDirectoryName(dir))
                                     item.ToolTipText = item.Tag
                                 End If
@@ -256,7 +257,7 @@ Partial Public Class Main_Form
                         If VisibleAddons_lv.Items.ContainsKey(dir) = False And HiddenAddons_lv.Items.ContainsKey(dir) = False Then
                             Dim lvitem As ListViewItem = VisibleAddons_lv.Items.Add(adpth) 'add the display name  
                             lvitem.Name = dir
-                            lvitem.Tag = dir
+                            lvitem.Tag = IO.Path.GetDirectoryName(dirstr)
                             lvitem.SubItems.Add(IO.Path.GetDirectoryName(dir))
                             lvitem.ToolTipText = lvitem.Tag
                         End If
@@ -266,7 +267,8 @@ Partial Public Class Main_Form
         Next
 
         'Check if dirs still exist, if they don't then remove    
-        For Each item As ListViewItem In VisibleAddons_lv.Items
+        ' A copy is walked, so that a removal does not skip the next item.
+        For Each item As ListViewItem In VisibleAddons_lv.Items.Cast(Of ListViewItem).ToList()
             Dim dirx As String = item.Tag
             If Not My.Computer.FileSystem.DirectoryExists(dirx) Then
                 item.Remove()
@@ -415,8 +417,8 @@ Partial Public Class Main_Form
         AddonGroupTree.SelectedNode = AddonGroupTree.GetNodeAt(AddonGroupTree.PointToClient(Cursor.Position))
         If AddonsList.Items.ContainsKey(AddonGroupTree.SelectedNode.Text) Then
             AddonsList.Items(AddonsList.Items.IndexOfKey(AddonGroupTree.SelectedNode.Text)).Selected = True
-            If My.Computer.FileSystem.FileExists(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace("\", "_") + ".cmt") Then
-                CommentsBox.Text = My.Computer.FileSystem.ReadAllText(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace("\", "_") + ".cmt")
+            If My.Computer.FileSystem.FileExists(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace(IO.Path.DirectorySeparatorChar, "_") + ".cmt") Then
+                CommentsBox.Text = My.Computer.FileSystem.ReadAllText(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace(IO.Path.DirectorySeparatorChar, "_") + ".cmt")
             Else
                 CommentsBox.Text = Nothing
             End If
@@ -433,8 +435,8 @@ Partial Public Class Main_Form
     Private Sub AddonsList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddonsList.SelectedIndexChanged
         CommentsBox.Clear()
         If AddonsList.SelectedItems.Count > 0 Then
-            If My.Computer.FileSystem.FileExists(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace("\", "_") + ".cmt") Then
-                CommentsBox.Text = My.Computer.FileSystem.ReadAllText(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace("\", "_") + ".cmt")
+            If My.Computer.FileSystem.FileExists(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace(IO.Path.DirectorySeparatorChar, "_") + ".cmt") Then
+                CommentsBox.Text = My.Computer.FileSystem.ReadAllText(savepath + "\Comments\" + AddonsList.SelectedItems(0).Text.Replace(IO.Path.DirectorySeparatorChar, "_") + ".cmt")
             Else
                 CommentsBox.Text = Nothing
             End If

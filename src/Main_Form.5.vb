@@ -102,8 +102,9 @@ Partial Public Class Main_Form
     End Sub
 
     Private Sub TreeViewContextMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TreeViewContextMenu.Opening
-        ' Keeps the menu item in step with the same level-1 rule used in AfterSelect.
-        If AddonGroupTree.SelectedNode.Level <> 1 Then
+        ' Keeps the menu item in step with the same level-1 rule used in AfterSelect. With no node
+        ' selected, Rename is off as for any node that is not a group.
+        If AddonGroupTree.SelectedNode Is Nothing OrElse AddonGroupTree.SelectedNode.Level <> 1 Then
             RenameToolStripMenuItem.Enabled = False
         Else
             RenameToolStripMenuItem.Enabled = True

@@ -664,7 +664,7 @@ Partial Public Class Main_Form
                 My.Computer.FileSystem.CreateDirectory(savepath & "\Comments\")
             End If
             If AddonsList.SelectedItems.Count > 0 Then
-                My.Computer.FileSystem.WriteAllText(savepath & "\Comments\" & modname.Replace("\", "_") & ".cmt", CommentsBox.Text, False)
+                My.Computer.FileSystem.WriteAllText(savepath & "\Comments\" & modname.Replace(IO.Path.DirectorySeparatorChar, "_") & ".cmt", CommentsBox.Text, False)
             End If
         End If
 

@@ -8,10 +8,10 @@ Public Class AddonTests
         CloseMain()
     End Sub
 
-    ''' <summary>A game folder with addons by the scan's rules, an OA folder inside it and an additional search directory.</summary>
+    ''' <summary>A game folder with addons by the scan's rules, an OA folder and an additional search directory, their paths with capitals.</summary>
     Private Shared Function OpenGame(ByRef game As String, ByRef extra As String) As Main_Form
-        game = NewFolder()
-        extra = NewFolder()
+        game = Path.Combine(NewFolder(), "Games", "ArmA2")
+        extra = Directory.CreateDirectory(Path.Combine(NewFolder(), "Extra Mods")).FullName
         Dim oa = NewFolder()
         For Each addon In {"@cba", "@acre", "mods/@deep", "beta", "", "@sync/.rsync/.pack"}
             Directory.CreateDirectory(Path.Combine(game, addon, "addons"))
@@ -38,7 +38,7 @@ Public Class AddonTests
         Raise(target, "OnDragDrop", New DragEventArgs(data, 0, screen.X, screen.Y, DragDropEffects.All, DragDropEffects.Move))
     End Sub
 
-    ''' <summary>J4: the scan fills the library by its rules, additional directories are added once, kept and removed, folders dropped on a directory row are copied there, and selected addons are deleted.</summary>
+    ''' <summary>J4: the scan fills the library by its rules, additional directories are added once, kept and removed, folders dropped on a directory row are copied there, and selected addons are deleted and all leave the library.</summary>
     <Fact>
     Public Sub LibraryScansTheGameAndAdditionalDirectories()
         Dim game As String = Nothing, extra As String = Nothing
@@ -66,12 +66,17 @@ Public Class AddonTests
         Assert.Empty(form.AddonDirList.Items)
         Assert.Empty(File.ReadAllLines(Path.Combine(form.savepath, "addondirs.aad")))
 
-        form.VisibleAddons_lv.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "@acre").Selected = True
+        ' The game folder's three addons stand next to each other in the library.
+        For Each item As ListViewItem In form.VisibleAddons_lv.Items
+            item.Selected = item.ToolTipText.StartsWith(game)
+        Next
         Using New Dialogs(DialogResult.Yes)
             form.DeleteAddonsButton.PerformClick()
         End Using
         Assert.False(Directory.Exists(Path.Combine(game, "@acre")))
-        Assert.DoesNotContain("@acre", Texts(form.AddonsList))
+        Assert.False(Directory.Exists(Path.Combine(game, "mods", "@deep")))
+        Assert.Equal({"@jsrs", "@new", "@oamod"}, Texts(form.AddonsList).OrderBy(Function(t) t, StringComparer.Ordinal))
+        Assert.DoesNotContain("@cba", File.ReadAllText(Path.Combine(form.savepath, "Addon_Order.xml")))
     End Sub
 
     ''' <summary>J4: addons dragged to Hidden and moved Up / Down keep their place and visibility across a rescan; only visible ones are available.</summary>
@@ -132,8 +137,8 @@ Public Class AddonTests
         tree.Nodes(0).Checked = True
         form.CheckAllToolStripMenuItem.PerformClick()
         Dim jsrs = extra & Path.DirectorySeparatorChar & "packs" & Path.DirectorySeparatorChar & "@jsrs"
-        Dim both = """-mod=@cba;" & jsrs.ToLower() & """ "
-        Dim expected = If(Texts(form.AddonsList).ToList().IndexOf("@cba") < Texts(form.AddonsList).ToList().IndexOf("@jsrs"), both, """-mod=" & jsrs.ToLower() & ";@cba"" ")
+        Dim both = """-mod=@cba;" & jsrs & """ "
+        Dim expected = If(Texts(form.AddonsList).ToList().IndexOf("@cba") < Texts(form.AddonsList).ToList().IndexOf("@jsrs"), both, """-mod=" & jsrs & ";@cba"" ")
         Assert.Equal(expected, form.TextBox1.Text)
         tree.SelectedNode = second
         form.UncheckAllThisGroupToolStripMenuItem.PerformClick()
@@ -152,6 +157,8 @@ Public Class AddonTests
 
         tree.SelectedNode = tree.Nodes(0).Nodes(1)
         Raise(tree, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Raise(form.TreeViewContextMenu, "OnOpening", New ComponentModel.CancelEventArgs())
+        Assert.False(form.RenameToolStripMenuItem.Enabled)
         tree.SelectedNode = tree.Nodes(0).Nodes(0)
         Using answers As New Dialogs(DialogResult.OK)
             form.DeleteToolStripMenuItem.PerformClick()
@@ -160,26 +167,26 @@ Public Class AddonTests
         Assert.Equal({"Group 1/0"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & "/" & n.Nodes.Count))
     End Sub
 
-    ''' <summary>J6: a comment is saved when its box loses focus and shown again when the addon is selected in the list or the tree.</summary>
+    ''' <summary>J6: a comment, here on an addon in a subfolder, is saved when its box loses focus and shown again when the addon is selected in the list or the tree.</summary>
     <Fact>
     Public Sub CommentsAreSavedPerAddonAndShownAgain()
         Dim game As String = Nothing, extra As String = Nothing
         Dim form = OpenGame(game, extra)
         form.TabControl1.SelectedTab = form.AddonsAdv
-        Dim cba = form.AddonsList.Items("@cba")
-        cba.Selected = True
+        Dim deep = form.AddonsList.Items("mods" & Path.DirectorySeparatorChar & "@deep")
+        deep.Selected = True
         form.CommentsBox.Text = "Community base addons"
         Raise(form.CommentsBox, "OnValidated", EventArgs.Empty)
-        Assert.Equal("Community base addons", File.ReadAllText(Path.Combine(form.savepath, "Comments", "@cba.cmt")))
+        Assert.Equal("Community base addons", File.ReadAllText(Path.Combine(form.savepath, "Comments", "mods_@deep.cmt")))
         form.AddonsList.SelectedItems.Clear()
         form.AddonsList.Items("@acre").Selected = True
         Assert.Equal("", form.CommentsBox.Text)
         form.AddonsList.SelectedItems.Clear()
-        cba.Selected = True
+        deep.Selected = True
         Assert.Equal("Community base addons", form.CommentsBox.Text)
 
         form.AddonGroupTree.ExpandAll()
-        DropAddons(form, form.AddonGroupTree.Nodes(0).Nodes(0), "@cba")
+        DropAddons(form, form.AddonGroupTree.Nodes(0).Nodes(0), deep.Text)
         form.AddonsList.SelectedItems.Clear()
         Dim node = form.AddonGroupTree.Nodes(0).Nodes(0).Nodes(0)
         Cursor.Position = form.AddonGroupTree.PointToScreen(node.Bounds.Location + New Size(3, 3))

@@ -88,7 +88,10 @@ Public Class ProfileTests
 
         Dim data = FreshUserData()
         Dim launcher = Path.Combine(Environment.GetEnvironmentVariable("XDG_CONFIG_HOME"), "Example Studio", "ArmA II Launcher")
-        ARMA2_Launcher.My.MyProject.Computer.FileSystem.CopyDirectory(old, Path.Combine(launcher, "1.2.5.0", "Profiles", "Veteran"))
+        ' Of two profiles, the first by name becomes current.
+        For Each name In {"Veteran", "Zulu"}
+            ARMA2_Launcher.My.MyProject.Computer.FileSystem.CopyDirectory(old, Path.Combine(launcher, "1.2.5.0", "Profiles", name))
+        Next
         Directory.CreateDirectory(Path.Combine(launcher, "1.3.0.0"))
         Using answers As New Dialogs(DialogResult.Yes)
             Dim form = Reopen()

@@ -16,6 +16,10 @@ Public Class StartupTests
         Assert.EndsWith(" - v1.3.0.0", form.Text)
         Assert.Equal("Default", form.ProfileLabel.Text)
 
+        ' The settings go through their file, as they do when the program ends and starts again.
+        CloseMain()
+        ARMA2_Launcher.My.Settings.Save()
+        ARMA2_Launcher.My.Settings.Reload()
         Using answers As New Dialogs(New DialogResult() {})
             Dim again = Reopen()
             Assert.NotSame(form, again)
