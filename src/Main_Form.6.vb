@@ -510,6 +510,7 @@ Partial Public Class Main_Form
         If GamePathDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             a2exepath = GamePathDialog.FileName
             A2Path_tb.Text = a2exepath
+            Update_ParameterString()
         End If
     End Sub
 
@@ -517,6 +518,7 @@ Partial Public Class Main_Form
         If GamePathDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             a2betapath = GamePathDialog.FileName
             A2BetaPath_tb.Text = a2betapath
+            Update_ParameterString()
         End If
     End Sub
 
@@ -728,6 +730,7 @@ Partial Public Class Main_Form
         If GamePathDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             oaexepath = GamePathDialog.FileName
             OAPath_tb.Text = oaexepath
+            Update_ParameterString()
         End If
     End Sub
 End Class

@@ -47,6 +47,7 @@ Partial Public Class Main_Form
         If GamePathDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             oabetapath = GamePathDialog.FileName
             OABetaPath_tb.Text = oabetapath
+            Update_ParameterString()
         End If
     End Sub
 

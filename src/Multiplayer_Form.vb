@@ -499,7 +499,6 @@ Public Class Multiplayer_Form
                     GlobalDeclarations.addonscheckstatus = Main_Form.AddonGroupTree.Nodes(0).Checked
                     Main_Form.AddonGroupTree.Nodes(0).Checked = True
                     Main_Form.AddonGroupTree.Enabled = False
-                    Main_Form.OnlineCheck.Checked = True
                     If GlobalDeclarations.addonscheckstatus Then
                         Main_Form.Update_ParameterString()
                     End If
@@ -508,6 +507,7 @@ Public Class Multiplayer_Form
 
             Main_Form.IPBox.Text = ServerDataView.Item(11, ServerDataView.SelectedRows(0).Index).Value
             Main_Form.PortBox.Text = ServerDataView.Item(12, ServerDataView.SelectedRows(0).Index).Value
+            Main_Form.OnlineCheck.Checked = True
 
         End If
     End Sub

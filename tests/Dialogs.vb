@@ -26,6 +26,13 @@ Public NotInheritable Class Dialogs
         ticker.Start()
     End Sub
 
+    ''' <summary>Accepts a file dialog with the file name it was given, through its Open button: Mono's file dialog returns its own result, not the form's.</summary>
+    Public Shared ReadOnly Open As Action(Of Form) = Sub(f) Buttons(f).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+
+    Private Shared Function Buttons(parent As Control) As IEnumerable(Of Button)
+        Return parent.Controls.OfType(Of Button).Concat(parent.Controls.Cast(Of Control).SelectMany(Function(c) Buttons(c)))
+    End Function
+
     Private Sub Tick(sender As Object, e As EventArgs) Handles ticker.Tick
         Dim open = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not showing.Contains(f))
         If open Is Nothing Then Return

@@ -96,7 +96,7 @@ Public Class LaunchTests
         Assert.Equal(" -connect=127.0.0.2 -port=2302 ", form.TextBox1.Text)
     End Sub
 
-    ''' <summary>J3: Start Game starts the fitting external apps, then the game in its folder with the parameters, then hides; the tray's Start waits out the delay.</summary>
+    ''' <summary>J3: Start Game starts the fitting external apps, then the game in its folder with the parameters, then hides; the tray's Start waits out the delay; a path chosen after the version is started with its parameters.</summary>
     <Fact>
     Public Sub StartGameStartsAppsAndTheGameThenAppliesOnGameStart()
         Dim game = NewFolder(), apps = NewFolder()
@@ -118,6 +118,22 @@ Public Class LaunchTests
             Assert.Single(counting.Seen)
         End Using
         Assert.Equal(2, Launches(game, 2).Count)
+
+        ' A version chosen before its path: the path then chosen with Browse rebuilds the parameters.
+        form.Show()
+        form.TabControl1.SelectedTab = form.LaunchOptions
+        Using answers As New Dialogs(DialogResult.OK)
+            form.VersionSelect_combo.SelectedIndex = 1
+            Assert.Single(answers.Seen)
+        End Using
+        Dim oagame = NewFolder()
+        form.GamePathDialog.FileName = GameExe(oagame, "arma2oa.exe")
+        Using New Dialogs(Dialogs.Open)
+            form.SelectOAPath_btn.PerformClick()
+        End Using
+        form.DelayBox.Value = 0
+        form.StartButton.PerformClick()
+        Assert.Equal({"arma2oa.exe", oagame, "-mod=Expansion", "-nosplash"}, Launches(oagame, 1).Single())
     End Sub
 
     ''' <summary>J3's rules: a cancelled delay starts no game, and a missing executable path gives its message and starts nothing.</summary>

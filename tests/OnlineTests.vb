@@ -127,6 +127,9 @@ Public Class OnlineTests
         Assert.Equal(1, browser.ServerDataView.SelectedRows(0).Index)
         browser.AddToFavoritesToolStripMenuItem.PerformClick()
         Assert.Equal("Bravo Lobby|127.0.0.3|2302|", Rows(form.FavoritesList).Last())
+        ' A server without mods of its own: no question, and the join still plays online.
+        Raise(browser.ServerDataView, "OnCellDoubleClick", New DataGridViewCellEventArgs(3, 1))
+        Assert.Equal(" -connect=127.0.0.3 -port=2302 ", form.TextBox1.Text)
         browser.BackToTopButton.PerformClick()
         Assert.Equal(0, browser.ServerDataView.SelectedRows(0).Index)
 
