@@ -59,6 +59,7 @@ Partial Public Class Form1
             Else
                 MsgBox("Cannot use program without selecting ArmA 2 executable.")
                 Application.Exit()
+                Exit Sub
             End If
         Else
             exepath = IO.File.ReadAllLines(savepath & "\options.opt")(12)

@@ -28,6 +28,8 @@ Partial Public Class Form1
         ClientPoint.Y = e.Y 'Convert the screen y-coordinate to the Client y-coordinate
         ClientPoint = AddonGroupTree.PointToClient(ClientPoint)
         myNode = AddonGroupTree.GetNodeAt(ClientPoint) 'Find the node under the drop point
+        ' A drop on blank space or back onto the dragged node itself changes nothing.
+        If myNode Is Nothing OrElse Trim(myNode.Text) = Trim(DragNode.Text) Then Exit Sub
         If IsNothing(DragNode.Tag) Then
             DragNode.Tag = "N"
         End If
@@ -59,13 +61,13 @@ Partial Public Class Form1
             Dim thisnode As New TreeNode
             For Each thisnode In node.Nodes
                 If Trim(thisnode.Text) = Trim(nddrag.Text) Then
-                    AddonGroupTree.Nodes.Remove(thisnode)
+                    thisnode.Remove()
                     ExistInTreeView = sThree
                     Exit Function
                 ElseIf thisnode.Nodes.Count > 0 Then
                     ExistInTreeView(thisnode, nddrag)
                     If Trim(thisnode.Text) = Trim(nddrag.Text) Then
-                        AddonGroupTree.Nodes.Remove(thisnode)
+                        thisnode.Remove()
                         ExistInTreeView = sThree
                         Exit Function
                     End If
@@ -135,6 +137,7 @@ Partial Public Class Form1
 
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
+        If AddonGroupTree.SelectedNode Is Nothing Then Exit Sub
         AddonGroupTree.SelectedNode.Remove()
 
         If AddonGroupTree.Nodes.Count = 0 Then
@@ -203,7 +206,7 @@ Partial Public Class Form1
 
         Dim idx As Integer = AddonOrderList.SelectedIndex
         Dim val As String = AddonOrderList.SelectedItem
-        If idx < (AddonOrderList.Items.Count - 1) Then
+        If idx > -1 And idx < (AddonOrderList.Items.Count - 1) Then
             Dim nextIdx As Integer = AddonOrderList.SelectedIndex + 1
             Dim sTemp As String = AddonOrderList.Items(nextIdx)
             AddonOrderList.Items(nextIdx) = val
@@ -319,6 +322,7 @@ Partial Public Class Form1
         Dim curplace As Integer
         Dim tnsource As New TreeNode
         Dim grp As Integer
+        If AddonGroupTree.SelectedNode Is Nothing Then Exit Sub
         curplace = Me.AddonGroupTree.SelectedNode.Index
         tnsource = Me.AddonGroupTree.SelectedNode
         If AddonGroupTree.SelectedNode.Level = 0 Then
@@ -330,7 +334,7 @@ Partial Public Class Form1
         Else
             grp = AddonGroupTree.SelectedNode.Parent.Index
             If AddonGroupTree.SelectedNode.Index > 0 Then
-                Me.AddonGroupTree.Nodes.Remove(AddonGroupTree.SelectedNode)
+                AddonGroupTree.SelectedNode.Remove()
                 Me.AddonGroupTree.Nodes(grp).Nodes.Insert(curplace - 1, tnsource)
                 Me.AddonGroupTree.SelectedNode = Me.AddonGroupTree.Nodes(grp).Nodes(curplace - 1)
             End If
@@ -342,6 +346,7 @@ Partial Public Class Form1
         Dim curplace As Integer
         Dim tnsource As New TreeNode
         Dim grp As Integer
+        If AddonGroupTree.SelectedNode Is Nothing Then Exit Sub
         curplace = Me.AddonGroupTree.SelectedNode.Index
         tnsource = Me.AddonGroupTree.SelectedNode
         If AddonGroupTree.SelectedNode.Level = 0 Then
@@ -353,7 +358,7 @@ Partial Public Class Form1
         Else
             grp = AddonGroupTree.SelectedNode.Parent.Index
             If AddonGroupTree.SelectedNode.Index < AddonGroupTree.Nodes(grp).Nodes.Count - 1 Then
-                Me.AddonGroupTree.Nodes.Remove(AddonGroupTree.SelectedNode)
+                AddonGroupTree.SelectedNode.Remove()
                 Me.AddonGroupTree.Nodes(grp).Nodes.Insert(curplace + 1, tnsource)
                 Me.AddonGroupTree.SelectedNode = Me.AddonGroupTree.Nodes(grp).Nodes(curplace + 1)
             End If

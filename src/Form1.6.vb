@@ -27,31 +27,36 @@ Partial Public Class Form1
             My.Computer.FileSystem.DeleteFile(savepath & "\playerslist.xml")
         End If
         If FavoritesList.SelectedItems.Count > 0 Then
-            My.Computer.Network.DownloadFile("http://xmllive.hlsw.org:25000/xml/serverquery/ARMA2/" & FavoritesList.SelectedItems.Item(0).SubItems.Item(1).Text & ":" & FavoritesList.SelectedItems.Item(0).SubItems.Item(2).Text, savepath & "\playerslist.xml")
-            xml_playerslist = New XmlDocument
-            xml_playerslist.Load(savepath & "\playerslist.xml")
-            listofplayers = xml_playerslist.SelectNodes("/hlsw/serverstatus/players/player")
-            PlayersList_Form.PlayerListView.Items.Clear()
-            modelpath = Nothing '// clean old values
-            For Each player In listofplayers
-                curplayer = player.ChildNodes.Item(0).InnerText
-                If player.ChildNodes.Count = 4 Then
-                    modelpath = player.ChildNodes.Item(player.ChildNodes.Count - 3).InnerText
-                End If
-                score = player.ChildNodes.Item(player.ChildNodes.Count - 2).InnerText
-                ping = player.ChildNodes.Item(player.ChildNodes.Count - 1).InnerText
-                If Not curplayer = Nothing Then '//Don't list blank spots
-                    If Not modelpath = Nothing Then
-                        lvi = PlayersList_Form.PlayerListView.Items.Add((curplayer) & " [" & modelpath & "]")
-                    Else
-                        lvi = PlayersList_Form.PlayerListView.Items.Add((curplayer))
+            ' A server that cannot be reached, or answers with bad data, gives a message instead of a list.
+            Try
+                My.Computer.Network.DownloadFile("http://xmllive.hlsw.org:25000/xml/serverquery/ARMA2/" & FavoritesList.SelectedItems.Item(0).SubItems.Item(1).Text & ":" & FavoritesList.SelectedItems.Item(0).SubItems.Item(2).Text, savepath & "\playerslist.xml")
+                xml_playerslist = New XmlDocument
+                xml_playerslist.Load(savepath & "\playerslist.xml")
+                listofplayers = xml_playerslist.SelectNodes("/hlsw/serverstatus/players/player")
+                PlayersList_Form.PlayerListView.Items.Clear()
+                For Each player In listofplayers
+                    modelpath = Nothing '// clean old values
+                    curplayer = player.ChildNodes.Item(0).InnerText
+                    If player.ChildNodes.Count = 4 Then
+                        modelpath = player.ChildNodes.Item(player.ChildNodes.Count - 3).InnerText
                     End If
-                    lvi.SubItems.Add(ping)
-                    lvi.SubItems.Add(score)
-                End If
-            Next
-            PlayersList_Form.Text = "Player List - " & FavoritesList.SelectedItems.Item(0).Text
-            PlayersList_Form.Show()
+                    score = player.ChildNodes.Item(player.ChildNodes.Count - 2).InnerText
+                    ping = player.ChildNodes.Item(player.ChildNodes.Count - 1).InnerText
+                    If Not curplayer = Nothing Then '//Don't list blank spots
+                        If Not modelpath = Nothing Then
+                            lvi = PlayersList_Form.PlayerListView.Items.Add((curplayer) & " [" & modelpath & "]")
+                        Else
+                            lvi = PlayersList_Form.PlayerListView.Items.Add((curplayer))
+                        End If
+                        lvi.SubItems.Add(ping)
+                        lvi.SubItems.Add(score)
+                    End If
+                Next
+                PlayersList_Form.Text = "Player List - " & FavoritesList.SelectedItems.Item(0).Text
+                PlayersList_Form.Show()
+            Catch ex As Exception
+                MsgBox("Server Not Available")
+            End Try
         Else
             MsgBox("No server selected.")
         End If
@@ -200,7 +205,7 @@ Partial Public Class Form1
         Dim gameexe As String
         Dim shortcutdesktopret As Boolean
         If BetaCheck.Checked Then
-            gameexe = gamepath & "\beta\arma2.exe "
+            gameexe = gamepath & "\beta\arma2.exe"
         Else
             gameexe = gamepath & "\arma2.exe"
         End If

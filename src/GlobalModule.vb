@@ -63,21 +63,21 @@ Module GlobalModule
     Sub savefavoriteservers()
         My.Computer.FileSystem.WriteAllText(Form1.savepath + "\favoriteservers.fsl", Nothing, False)
         For Servers = 0 To Form1.FavoritesList.Items.Count - 1
-            ' Four fields per server: the item text and subitems 1 to 3. The fields are joined by
-            ' commas and split on commas when loaded, so no field may contain a comma.
-            My.Computer.FileSystem.WriteAllText(Form1.savepath + "\favoriteservers.fsl", Form1.FavoritesList.Items.Item(Servers).Text + "," + Form1.FavoritesList.Items.Item(Servers).SubItems(1).Text + "," + Form1.FavoritesList.Items.Item(Servers).SubItems(2).Text + "," + Form1.FavoritesList.Items.Item(Servers).SubItems(3).Text + vbCrLf, True)
+            ' Four fields per server: the item text and subitems 1 to 3. The fields are percent-encoded,
+            ' joined by commas and split on commas when loaded, so a comma in a field stays in it.
+            My.Computer.FileSystem.WriteAllText(Form1.savepath + "\favoriteservers.fsl", Uri.EscapeDataString(Form1.FavoritesList.Items.Item(Servers).Text) + "," + Uri.EscapeDataString(Form1.FavoritesList.Items.Item(Servers).SubItems(1).Text) + "," + Uri.EscapeDataString(Form1.FavoritesList.Items.Item(Servers).SubItems(2).Text) + "," + Uri.EscapeDataString(Form1.FavoritesList.Items.Item(Servers).SubItems(3).Text) + vbCrLf, True)
         Next
     End Sub
 
     Sub saveventinfo()
-        ' Seven comma-joined fields with no line ending. ventinfo(0) to ventinfo(6) in loadoptions
-        ' read them back by position.
-        My.Computer.FileSystem.WriteAllText(Form1.savepath + "\ventconfig.cfg", Form1.VentPathBox.Text + "," + Form1.VentServerNameBox.Text + "," + Form1.VentServerBox.Text + "," + Form1.VentPortBox.Text + "," + Form1.VentPassBox.Text + "," + Form1.VentChanBox.Text + "," + Form1.VentChanPassBox.Text, False)
+        ' Seven percent-encoded, comma-joined fields with no line ending. ventinfo(0) to ventinfo(6) in
+        ' loadoptions read them back by position.
+        My.Computer.FileSystem.WriteAllText(Form1.savepath + "\ventconfig.cfg", Uri.EscapeDataString(Form1.VentPathBox.Text) + "," + Uri.EscapeDataString(Form1.VentServerNameBox.Text) + "," + Uri.EscapeDataString(Form1.VentServerBox.Text) + "," + Uri.EscapeDataString(Form1.VentPortBox.Text) + "," + Uri.EscapeDataString(Form1.VentPassBox.Text) + "," + Uri.EscapeDataString(Form1.VentChanBox.Text) + "," + Uri.EscapeDataString(Form1.VentChanPassBox.Text), False)
     End Sub
 
     Sub savetsinfo()
-        ' Eight comma-joined fields, read back by position into tsinfo(0) to tsinfo(7).
-        My.Computer.FileSystem.WriteAllText(Form1.savepath + "\tsconfig.cfg", Form1.TSPathBox.Text + "," + Form1.TSLoginBox.Text + "," + Form1.TSPassBox.Text + "," + Form1.TSNickBox.Text + "," + Form1.TSServerBox.Text + "," + Form1.TSPortBox.Text + "," + Form1.TSChanBox.Text + "," + Form1.TSChanPassBox.Text, False)
+        ' Eight percent-encoded, comma-joined fields, read back by position into tsinfo(0) to tsinfo(7).
+        My.Computer.FileSystem.WriteAllText(Form1.savepath + "\tsconfig.cfg", Uri.EscapeDataString(Form1.TSPathBox.Text) + "," + Uri.EscapeDataString(Form1.TSLoginBox.Text) + "," + Uri.EscapeDataString(Form1.TSPassBox.Text) + "," + Uri.EscapeDataString(Form1.TSNickBox.Text) + "," + Uri.EscapeDataString(Form1.TSServerBox.Text) + "," + Uri.EscapeDataString(Form1.TSPortBox.Text) + "," + Uri.EscapeDataString(Form1.TSChanBox.Text) + "," + Uri.EscapeDataString(Form1.TSChanPassBox.Text), False)
     End Sub
 
 
@@ -191,7 +191,7 @@ Module GlobalModule
             For i = 0 To favservers.Length - 1
                 ' Each line needs at least four comma-separated fields. This region is outside the
                 ' Try, so a shorter line raises out of loadoptions.
-                Dim favorites() As String = favservers(i).Split(",")
+                Dim favorites() As String = Array.ConvertAll(favservers(i).Split(","), Function(field) Uri.UnescapeDataString(field))
                 With Form1.FavoritesList
                     With .Items.Add(favorites(0))
                         .SubItems.Add(favorites(1))
@@ -216,7 +216,7 @@ Module GlobalModule
         Form1.VentChanBox.Text = Nothing
         Form1.VentChanPassBox.Text = Nothing
         If My.Computer.FileSystem.FileExists(Form1.savepath + "\ventconfig.cfg") = True Then
-            Dim ventinfo() As String = System.IO.File.ReadAllText(Form1.savepath + "\ventconfig.cfg").Split(",")
+            Dim ventinfo() As String = Array.ConvertAll(System.IO.File.ReadAllText(Form1.savepath + "\ventconfig.cfg").Split(","), Function(field) Uri.UnescapeDataString(field))
             Form1.VentPathBox.Text = ventinfo(0)
             Form1.VentServerNameBox.Text = ventinfo(1)
             Form1.VentServerBox.Text = ventinfo(2)
@@ -235,7 +235,7 @@ Module GlobalModule
         Form1.TSChanBox.Text = Nothing
         Form1.TSChanPassBox.Text = Nothing
         If My.Computer.FileSystem.FileExists(Form1.savepath + "\tsconfig.cfg") = True Then
-            Dim tsinfo() As String = System.IO.File.ReadAllText(Form1.savepath + "\tsconfig.cfg").Split(",")
+            Dim tsinfo() As String = Array.ConvertAll(System.IO.File.ReadAllText(Form1.savepath + "\tsconfig.cfg").Split(","), Function(field) Uri.UnescapeDataString(field))
             Form1.TSPathBox.Text = tsinfo(0)
             Form1.TSLoginBox.Text = tsinfo(1)
             Form1.TSPassBox.Text = tsinfo(2)
@@ -330,7 +330,7 @@ Module GlobalModule
             Dim ch As String = s.Substring(i, 1)
             Select Case ch
                 Case "+"
-                    If use_plus_for_space Then result &= "+" Else result &= " "
+                    If use_plus_for_space Then result &= " " Else result &= "+"
                     i += 1
                 Case "%"
                     ' The two characters after % are read as hex, so %41 becomes A. Substring

@@ -176,8 +176,10 @@ Partial Public Class Main_Form
     ''' Only the position is saved here. Size is saved on ResizeEnd.
     ''' </summary>
     Private Sub Form1_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        My.Settings.winposx = Location.X
-        My.Settings.winposy = Location.Y
+        ' A minimized window sits off screen, so its normal position is kept instead.
+        Dim winbounds As Rectangle = If(WindowState = FormWindowState.Minimized, RestoreBounds, Bounds)
+        My.Settings.winposx = winbounds.X
+        My.Settings.winposy = winbounds.Y
 
         SaveTreeViewToXMLFile(savepath & "\Addon_Structure.xml")
     End Sub

@@ -478,7 +478,8 @@ Partial Public Class Main_Form
                 .ScriptErrorsCheck.Checked = False
                 .AddParametersBox.Text = String.Empty
                 .BetaCheck.Checked = False
-                .A2BetaPath_tb.Text = String.Empty
+                .a2betapath = String.Empty
+                .A2BetaPath_tb.Text = .a2betapath
                 .GameStartCombo.SelectedIndex = 0
                 .ProfileCheck.Checked = False
                 .DelayBox.Value = 0
@@ -508,9 +509,9 @@ Partial Public Class Main_Form
                 Dim FavArray As String() = System.IO.File.ReadAllLines(savepath & "\favoriteservers.fsl") 'Each line of the file becomes one array element.
                 For i = 0 To FavArray.Length - 1
                     ' Each favourite line needs at least four comma-separated fields, or the index
-                    ' below throws uncaught. For example, "a,b,c,d,e" keeps a to d and drops e. A
-                    ' comma inside a field splits it.
-                    Dim FavArray2 As String() = FavArray(i).Split(",")
+                    ' below throws uncaught. For example, "a,b,c,d,e" keeps a to d and drops e. The
+                    ' fields are percent-encoded, so a comma inside a field does not split it.
+                    Dim FavArray2 As String() = Array.ConvertAll(FavArray(i).Split(","), Function(field) Uri.UnescapeDataString(field))
                     Dim favoriteitem As ListViewItem = .FavoritesList.Items.Add(FavArray2(0))
                     favoriteitem.SubItems.Add(FavArray2(1))
                     favoriteitem.SubItems.Add(FavArray2(2))

@@ -19,6 +19,8 @@ Partial Public Class Main_Form
                 Else
                     If BetaCheck.Checked = True Then
                         If A2BetaPath_tb.Text = String.Empty Then
+                            ' Without a beta path the list starts empty, as without beta.
+                            modstring = Chr(34) + "-mod="
                         Else
                             ' The opening quote keeps paths with spaces inside one argument; it is
                             ' closed after the list is complete.
@@ -39,6 +41,7 @@ Partial Public Class Main_Form
                 Else
                     If BetaCheck.Checked = True Then
                         If OABetaPath_tb.Text = String.Empty Then
+                            modstring = Chr(34) + "-mod="
                         Else
                             modstring = Chr(34) + "-mod=Expansion\beta;Expansion\beta\Expansion" + ";"
                             modcount = 2
@@ -54,6 +57,7 @@ Partial Public Class Main_Form
                 Else
                     If BetaCheck.Checked = True Then
                         If OABetaPath_tb.Text = String.Empty Then
+                            modstring = Chr(34) + "-mod="
                         Else
                             modstring = Chr(34) + "-mod=" + IO.Path.GetDirectoryName(A2Path_tb.Text) + ";" + "Expansion" + ";" + "ca" + ";" + "Expansion\beta" + ";" + "Expansion\beta\Expansion" + ";"
                             modcount = 3
@@ -394,8 +398,8 @@ Partial Public Class Main_Form
 
     Private Sub AddonGroupTree_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AddonGroupTree.KeyDown
         If e.KeyCode = Keys.Delete Then
-            ' The root node cannot be deleted.
-            If Not AddonGroupTree.SelectedNode Is AddonGroupTree.TopNode Then
+            ' The root node cannot be deleted, and with no node selected there is nothing to delete.
+            If Not AddonGroupTree.SelectedNode Is Nothing AndAlso Not AddonGroupTree.SelectedNode Is AddonGroupTree.Nodes(0) Then
                 AddonGroupTree.SelectedNode.Remove()
                 ' The tree must always hold a group. The replacement is named "Group 1" because
                 ' the count is 0 here.
@@ -460,6 +464,8 @@ Partial Public Class Main_Form
     Private Sub AddonGroupTree_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles AddonGroupTree.DragDrop
         Dim targetpoint As Point = AddonGroupTree.PointToClient(New Point(e.X, e.Y))
         Dim TargetNode As TreeNode = AddonGroupTree.GetNodeAt(targetpoint)
+        ' A drop on blank space below the last node has no target.
+        If TargetNode Is Nothing Then Exit Sub
         Dim sFormats() As String = e.Data.GetFormats()
         Dim sFormat As String = Nothing
         ' All format names are joined into one string so that one Contains test covers them.
@@ -535,8 +541,8 @@ Partial Public Class Main_Form
     End Sub
 
     Private Sub MoveNodeinTree(ByVal draggednode As TreeNode, ByVal targetnode As TreeNode, ByVal e As System.Windows.Forms.DragEventArgs)
-        'Check if dragged node NOT equal to target    
-        If draggednode.Equals(targetnode) = False Then
+        'Check if dragged node NOT equal to target, nor an ancestor of it
+        If draggednode.Equals(targetnode) = False AndAlso ContainsNode(draggednode, targetnode) = False Then
             If e.Effect = System.Windows.Forms.DragDropEffects.Move Then
                 'IF DRAGGED NODE IS GROUP
                 If draggednode.Tag = "Group" Then

@@ -24,7 +24,7 @@ Partial Public Class Main_Form
     ''' </summary>
     Private Sub AddonGroupTree_NodeStatus()
         If Me.Visible Then
-            Dim topnode As TreeNode = AddonGroupTree.TopNode
+            Dim topnode As TreeNode = AddonGroupTree.Nodes(0)
             If topnode.Checked = True Then
                 For Each level2_node As TreeNode In topnode.Nodes
                     level2_node.ForeColor = Color.Black
@@ -50,7 +50,7 @@ Partial Public Class Main_Form
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
 
         ' The root cannot be deleted. Deleting a group also deletes the addon nodes under it.
-        If AddonGroupTree.SelectedNode IsNot AddonGroupTree.TopNode Then
+        If AddonGroupTree.SelectedNode IsNot Nothing AndAlso AddonGroupTree.SelectedNode IsNot AddonGroupTree.Nodes(0) Then
             AddonGroupTree.SelectedNode.Remove()
 
             ' Keeps the rule that the root always holds at least one group. The count is 0 here,
@@ -264,14 +264,14 @@ Partial Public Class Main_Form
         'Create the Copy of Each Draged Item 
         For Each Item As ListViewItem In dragedItems
 
-            'Get the item to drag to (at the Drop Point)
-            dragToItem = DirectCast(sender, ListView).GetItemAt(destinationX, destinationY)
+            'Get the item to drag to (at the Drop Point); each later item goes after the one placed before it
+            If InsertOffset = 0 Then dragToItem = DirectCast(sender, ListView).GetItemAt(destinationX, destinationY)
 
             'Place the Draged Item inn the Destination ListView
             If Not dragToItem Is Nothing Then
                 ' A clone is inserted before the original is removed. This works whichever list
-                ' the original came from.
-                lv.Items.Insert(dragToItem.Index + 1 + InsertOffset, Item.Clone)
+                ' the original came from, and the next item goes after this clone.
+                dragToItem = lv.Items.Insert(dragToItem.Index + 1, Item.Clone)
                 InsertOffset += 1
             Else
                 ' Dropping on empty space appends the items to the end.
@@ -403,14 +403,14 @@ Partial Public Class Main_Form
         'Create the Copy of Each Draged Item 
         For Each Item As ListViewItem In dragedItems
 
-            'Get the item to drag to (at the Drop Point)
-            dragToItem = DirectCast(sender, ListView).GetItemAt(destinationX, destinationY)
+            'Get the item to drag to (at the Drop Point); each later item goes after the one placed before it
+            If InsertOffset = 0 Then dragToItem = DirectCast(sender, ListView).GetItemAt(destinationX, destinationY)
 
             'Place the Draged Item inn the Destination ListView
             If Not dragToItem Is Nothing Then
-                ' Same ordering rule as the visible list: items go after the target, offset by how
-                ' many have already been placed.
-                lv.Items.Insert(dragToItem.Index + 1 + InsertOffset, Item.Clone)
+                ' Same ordering rule as the visible list: the first item goes after the target, and
+                ' each later one after the item placed before it.
+                dragToItem = lv.Items.Insert(dragToItem.Index + 1, Item.Clone)
                 InsertOffset += 1
             Else
                 lv.Items.Insert(lv.Items.Count, Item.Clone)
@@ -519,9 +519,9 @@ Partial Public Class Main_Form
     Private Sub OrderUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrderUp.Click
         Dim insertarray() As Integer, removearray() As Object
         Dim insertindex As Integer
-        ' Assumes at least one item is selected. If the topmost selected item is already at index
-        ' 0, the whole block stays put.
-        If VisibleAddons_lv.SelectedIndices(0) > 0 Then
+        ' With nothing selected nothing moves. If the topmost selected item is already at index 0,
+        ' the whole block stays put.
+        If VisibleAddons_lv.SelectedIndices.Count > 0 AndAlso VisibleAddons_lv.SelectedIndices(0) > 0 Then
             'Build a copy of the indices as the selected items update before indices do
             ReDim insertarray(VisibleAddons_lv.SelectedIndices.Count - 1)
             VisibleAddons_lv.SelectedIndices.CopyTo(insertarray, 0)
@@ -552,8 +552,8 @@ Partial Public Class Main_Form
         Dim insertarray() As Integer, removearray() As Object
         Dim InsertIndex As Integer
 
-        ' If the bottom selected item is already last, nothing moves.
-        If VisibleAddons_lv.SelectedIndices(VisibleAddons_lv.SelectedIndices.Count - 1) < VisibleAddons_lv.Items.Count - 1 Then
+        ' With nothing selected, or if the bottom selected item is already last, nothing moves.
+        If VisibleAddons_lv.SelectedIndices.Count > 0 AndAlso VisibleAddons_lv.SelectedIndices(VisibleAddons_lv.SelectedIndices.Count - 1) < VisibleAddons_lv.Items.Count - 1 Then
 
             'Build a copy of the indices as the selected items update before indices do
             ReDim insertarray(VisibleAddons_lv.SelectedIndices.Count - 1)

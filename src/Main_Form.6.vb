@@ -188,53 +188,59 @@ Partial Public Class Main_Form
     Private Sub GetPlayerListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetPlayerListToolStripMenuItem.Click
         ' DownloadFile without the overwrite flag throws if the file already exists, so the last
         ' query's file is removed first.
-        If My.Computer.FileSystem.FileExists(savepath & "\serverinfo.xml") = True Then
-            My.Computer.FileSystem.DeleteFile(savepath & "\serverinfo.xml")
+        If My.Computer.FileSystem.FileExists(savepath & "\playerslist.xml") = True Then
+            My.Computer.FileSystem.DeleteFile(savepath & "\playerslist.xml")
         End If
         If FavoritesList.SelectedItems.Count > 0 Then
 
 
-            My.Computer.Network.DownloadFile("http://xmllive.hlsw.org:25000/xml/serverquery/ARMA2/" & FavoritesList.SelectedItems(0).SubItems(1).Text & ":" & FavoritesList.SelectedItems(0).SubItems(2).Text, savepath & "\serverinfo.xml")
-            Dim xmldocofserver As XmlDocument = New XmlDocument()
-            ' With no resolver, external DTDs and entities named in the downloaded XML are not
-            ' fetched.
-            xmldocofserver.XmlResolver = Nothing
-            xmldocofserver.Load(savepath & "\serverinfo.xml")
-            Dim playerlist As XmlNodeList
-            Dim nodeofplayer As XmlNode
-            Dim playername, playerscore, playerposse As String
-            playerlist = xmldocofserver.SelectNodes("/hlsw/serverstatus/players/player")
-            PlayersList_Form.PlayerListView.Items.Clear()
-            Dim playertitle As String = Nothing
-            For Each nodeofplayer In playerlist
-                playertitle = Nothing
-                playername = nodeofplayer.ChildNodes.Item(0).InnerText
-                If nodeofplayer.ChildNodes.Count = 4 Then
-                    ' A player node has three or four children, and fields are counted from the
-                    ' end. With four children the title is at index 1, the score at 2 and the
-                    ' posse at 3. With three there is no title, the score is at 1 and the posse at
-                    ' 2.
-                    playertitle = nodeofplayer.ChildNodes.Item(nodeofplayer.ChildNodes.Count - 3).InnerText
-                End If
-                playerscore = nodeofplayer.ChildNodes.Item(nodeofplayer.ChildNodes.Count - 2).InnerText
-                playerposse = nodeofplayer.ChildNodes.Item(nodeofplayer.ChildNodes.Count - 1).InnerText
-                ' Comparing a string to Nothing in VB treats Nothing as an empty string, so
-                ' players with an empty name are skipped.
-                If playername <> Nothing Then
-                    Dim addtolist As ListViewItem
-                    If playertitle <> Nothing Then
-                        addtolist = PlayersList_Form.PlayerListView.Items.Add(playername & " [" & playertitle & "]")
-                    Else
-                        addtolist = PlayersList_Form.PlayerListView.Items.Add(playername)
+            ' The player list has its own file, so it never meets the favourite info worker's file.
+            ' A server that cannot be reached, or answers with bad data, gives a message instead of a list.
+            Try
+                My.Computer.Network.DownloadFile("http://xmllive.hlsw.org:25000/xml/serverquery/ARMA2/" & FavoritesList.SelectedItems(0).SubItems(1).Text & ":" & FavoritesList.SelectedItems(0).SubItems(2).Text, savepath & "\playerslist.xml")
+                Dim xmldocofserver As XmlDocument = New XmlDocument()
+                ' With no resolver, external DTDs and entities named in the downloaded XML are not
+                ' fetched.
+                xmldocofserver.XmlResolver = Nothing
+                xmldocofserver.Load(savepath & "\playerslist.xml")
+                Dim playerlist As XmlNodeList
+                Dim nodeofplayer As XmlNode
+                Dim playername, playerscore, playerposse As String
+                playerlist = xmldocofserver.SelectNodes("/hlsw/serverstatus/players/player")
+                PlayersList_Form.PlayerListView.Items.Clear()
+                Dim playertitle As String = Nothing
+                For Each nodeofplayer In playerlist
+                    playertitle = Nothing
+                    playername = nodeofplayer.ChildNodes.Item(0).InnerText
+                    If nodeofplayer.ChildNodes.Count = 4 Then
+                        ' A player node has three or four children, and fields are counted from the
+                        ' end. With four children the title is at index 1, the score at 2 and the
+                        ' posse at 3. With three there is no title, the score is at 1 and the posse at
+                        ' 2.
+                        playertitle = nodeofplayer.ChildNodes.Item(nodeofplayer.ChildNodes.Count - 3).InnerText
                     End If
+                    playerscore = nodeofplayer.ChildNodes.Item(nodeofplayer.ChildNodes.Count - 2).InnerText
+                    playerposse = nodeofplayer.ChildNodes.Item(nodeofplayer.ChildNodes.Count - 1).InnerText
+                    ' Comparing a string to Nothing in VB treats Nothing as an empty string, so
+                    ' players with an empty name are skipped.
+                    If playername <> Nothing Then
+                        Dim addtolist As ListViewItem
+                        If playertitle <> Nothing Then
+                            addtolist = PlayersList_Form.PlayerListView.Items.Add(playername & " [" & playertitle & "]")
+                        Else
+                            addtolist = PlayersList_Form.PlayerListView.Items.Add(playername)
+                        End If
 
-                    addtolist.SubItems.Add(playerposse)
-                    addtolist.SubItems.Add(playerscore)
-                End If
-            Next
+                        addtolist.SubItems.Add(playerposse)
+                        addtolist.SubItems.Add(playerscore)
+                    End If
+                Next
 
-            PlayersList_Form.Text = "Player List - " & FavoritesList.SelectedItems(0).Text
-            PlayersList_Form.Show()
+                PlayersList_Form.Text = "Player List - " & FavoritesList.SelectedItems(0).Text
+                PlayersList_Form.Show()
+            Catch ex As Exception
+                MsgBox("Server Not Available")
+            End Try
         Else
             MsgBox("No server selected.")
         End If
@@ -309,6 +315,8 @@ Partial Public Class Main_Form
     ''' RunWorkerCompleted shows on the UI thread.
     ''' </summary>
     Private Sub ServerInfoWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ServerInfoWorker.DoWork
+        ' The query's address goes to RunWorkerCompleted, which compares it with the selection.
+        e.Result = url
         Dim pinger As System.Net.NetworkInformation.Ping = New System.Net.NetworkInformation.Ping
         If My.Computer.FileSystem.FileExists(savepath & "\serverinfo.xml") = True Then
             My.Computer.FileSystem.DeleteFile(savepath & "\serverinfo.xml")
@@ -382,7 +390,7 @@ Partial Public Class Main_Form
             favmods = Nothing
             favping = Nothing
         End Try
-
+        pinger.Dispose()
 
     End Sub
 
@@ -392,6 +400,11 @@ Partial Public Class Main_Form
     ''' this expects the list to be empty before each run.
     ''' </summary>
     Private Sub ServerInfoWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ServerInfoWorker.RunWorkerCompleted
+        ' A favourite selected while this query ran is queried now, and only its result is shown.
+        If e.Error Is Nothing AndAlso e.Result <> url Then
+            ServerInfoWorker.RunWorkerAsync()
+            Exit Sub
+        End If
         FavServerInfo.Items.Add(favmission)
         FavServerInfo.Items(0).SubItems.Add(favmapname)
         FavServerInfo.Items(0).SubItems.Add(favmods)
@@ -406,9 +419,9 @@ Partial Public Class Main_Form
             ' URL.
             url = "http://xmllive.hlsw.org:25000/xml/serverquery/ARMA2/" & FavoritesList.SelectedItems(0).SubItems(1).Text & ":" & FavoritesList.SelectedItems(0).SubItems(2).Text
             favaddress = FavoritesList.SelectedItems(0).SubItems(1).Text
-            ' RunWorkerAsync throws InvalidOperationException if the previous query is still
-            ' running.
-            ServerInfoWorker.RunWorkerAsync()
+            ' While the previous query still runs, RunWorkerCompleted starts the one for this
+            ' favourite.
+            If Not ServerInfoWorker.IsBusy Then ServerInfoWorker.RunWorkerAsync()
         Else
             ' Clearing here when the selection becomes empty is what leaves row 0 free for the
             ' next result.

@@ -66,7 +66,8 @@ Partial Public Class Main_Form
     Public Sub savefavoriteservers()
         My.Computer.FileSystem.WriteAllText(savepath + "\favoriteservers.fsl", Nothing, False)
         For i = 0 To FavoritesList.Items.Count - 1
-            My.Computer.FileSystem.WriteAllText(savepath + "\favoriteservers.fsl", FavoritesList.Items(i).Text + "," + FavoritesList.Items(i).SubItems(1).Text + "," + FavoritesList.Items(i).SubItems(2).Text + "," + FavoritesList.Items(i).SubItems(3).Text + vbNewLine, True)
+            ' Each field is percent-encoded, so a comma in a description or password stays in its field.
+            My.Computer.FileSystem.WriteAllText(savepath + "\favoriteservers.fsl", Uri.EscapeDataString(FavoritesList.Items(i).Text) + "," + Uri.EscapeDataString(FavoritesList.Items(i).SubItems(1).Text) + "," + Uri.EscapeDataString(FavoritesList.Items(i).SubItems(2).Text) + "," + Uri.EscapeDataString(FavoritesList.Items(i).SubItems(3).Text) + vbNewLine, True)
         Next
     End Sub
 
@@ -103,9 +104,9 @@ Partial Public Class Main_Form
             Select Case ch
                 Case "+"
                     If use_plus_for_space Then
-                        UrlDecode &= "+"
-                    Else
                         UrlDecode &= " "
+                    Else
+                        UrlDecode &= "+"
                     End If
                     i += 1
                 Case "%"
@@ -194,7 +195,8 @@ Partial Public Class Main_Form
             appval = Application.ProductVersion.ToString.Replace(".", Nothing)
             currentval = currentversion.Replace(".", Nothing)
 
-            If appval < currentval Then
+            ' Compared part by part, so 1.10 is newer than 1.9.
+            If New Version(Application.ProductVersion) < New Version(currentversion) Then
                 UpdateToolStripButton.Visible = True
             End If
 

@@ -50,6 +50,8 @@ Public Class Multiplayer_Form
         ' Maximum is the last row index so the i passed to ReportProgress lands exactly on it;
         ' e.g. 300 + 200 lines gives Maximum 499 and a final Value of 499.
         StatusProgressBar.Maximum = a2servers.Length + oaservers.Length - 1
+        ' Refresh waits for this parse; ParseWorker_RunWorkerCompleted enables it again.
+        RefreshButton.Enabled = False
         ParseWorker.RunWorkerAsync()
     End Sub
     Private Sub Generate_Serverlist()
@@ -78,6 +80,7 @@ Public Class Multiplayer_Form
         list.Start()
         Do Until list.HasExited
         Loop
+        list.Dispose()
         ' Both lists are held in memory before the files are deleted; a failed delete is ignored
         ' because nothing reads the files again.
         a2servers = IO.File.ReadAllLines(A2readout)
@@ -106,6 +109,8 @@ Public Class Multiplayer_Form
             Return roundTrip
         Catch
             Return 9999
+        Finally
+            ping.Dispose()
         End Try
 
     End Function
@@ -133,7 +138,7 @@ Public Class Multiplayer_Form
             ' with fewer than 47 parts or no port is skipped, but progress is still reported so
             ' the bar keeps pace with i.
             If serverparams.Length < 47 OrElse serverparams(0).Split(":").Length < 2 Then
-                ParseWorker.ReportProgress(i, i + 2 & " Servers Scanned")
+                ParseWorker.ReportProgress(i, i + 1 & " Servers Scanned")
                 Continue For
             End If
             Dim serverentry As DataRow = ds.Tables(0).Rows.Add() 'add an empty row to the table for us to fill
@@ -161,7 +166,7 @@ Public Class Multiplayer_Form
             ' Called only after every column is filled, so the filter gets the complete row
             ' together with the raw fields.
             FilterData.filterserverdata(serverentry, serverparams)
-            ParseWorker.ReportProgress(i, i + 2 & " Servers Scanned")
+            ParseWorker.ReportProgress(i, i + 1 & " Servers Scanned")
         Next
 
     End Sub
@@ -208,6 +213,8 @@ Public Class Multiplayer_Form
             msgresult = MsgBox("Ping is slow and may take several minutes," & vbNewLine & "depending on your list length. Continue?", MsgBoxStyle.YesNo, "Refresh All Pings")
             If msgresult = MsgBoxResult.Yes Then
                 RefreshPingButton.Text = "Stop Ping Progress"
+                ' Refresh would clear the table under the pinging worker.
+                RefreshButton.Enabled = False
                 ' Last row index, matching the i passed to ReportProgress.
                 StatusProgressBar.Maximum = ds.Tables(0).Rows.Count - 1
                 PingWorker.RunWorkerAsync()
@@ -224,10 +231,11 @@ Public Class Multiplayer_Form
                 If PingWorker.CancellationPending Then
                     Exit Sub
                 Else
-                    ' Rows(i).Index equals i, so this takes the i-th row of the view in its
-                    ' current sort order; the ping is written to that row's DataRow.
-                    Dim customrow As System.Data.DataRowView = ServerDV.Item(ServerDataView.Rows(i).Index)
-                    customrow("Ping") = GetPingMs(customrow("IP Address"))
+                    ' Takes the i-th row of the table, whatever the grid's sort order. The ping
+                    ' is written on the UI thread, which the grid bound to the table runs on.
+                    Dim customrow As System.Data.DataRow = ds.Tables(0).Rows(i)
+                    Dim pingms As Integer = GetPingMs(customrow("IP Address"))
+                    Me.Invoke(New MethodInvoker(Sub() customrow("Ping") = pingms))
                     PingWorker.ReportProgress(i, "Pinging Server " & i + 1 & " of " & ds.Tables(0).Rows.Count)
                 End If
             Next
@@ -246,6 +254,7 @@ Public Class Multiplayer_Form
         StatusProgressBar.Value = 0
         StatusLabel1.Text = "Server Count: " & ServerDataView.Rows.Count
         RefreshPingButton.Text = "Refresh Pings Only"
+        RefreshButton.Enabled = Not ParseWorker.IsBusy
     End Sub
 
     ''' <summary>
@@ -327,9 +336,12 @@ Public Class Multiplayer_Form
     ''' </summary>
     Private Sub SearchButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchButton.Click
         If ServerDataView.Rows.Count > 0 And SearchBox.Text <> Nothing Then
+            ' With no row selected the search starts at the first row.
+            Dim searchstart As Integer = 0
+            If ServerDataView.SelectedRows.Count > 0 Then searchstart = ServerDataView.SelectedRows(0).Index + 1
             Select Case SearchFieldCombo.SelectedIndex
                 Case 1 'Server Name
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         Dim searchstring As String = ServerDataView.Item(3, i).Value
                         If searchstring.ToLower.Contains(SearchBox.Text.ToLower) Then
                             ServerDataView.ClearSelection()
@@ -339,7 +351,7 @@ Public Class Multiplayer_Form
                         End If
                     Next
                 Case 2 'Mission
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         Dim searchstring As String = ServerDataView.Item(4, i).Value
                         If searchstring.ToLower.Contains(SearchBox.Text.ToLower) Then
                             ServerDataView.ClearSelection()
@@ -349,7 +361,7 @@ Public Class Multiplayer_Form
                         End If
                     Next
                 Case 3 'Map
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         Dim searchstring As String = ServerDataView.Item(5, i).Value
                         If searchstring.ToLower.Contains(SearchBox.Text.ToLower) Then
                             ServerDataView.ClearSelection()
@@ -359,7 +371,7 @@ Public Class Multiplayer_Form
                         End If
                     Next
                 Case 4 'Game Type
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         Dim searchstring As String = ServerDataView.Item(6, i).Value
                         If searchstring.ToLower.Contains(SearchBox.Text.ToLower) Then
                             ServerDataView.ClearSelection()
@@ -369,7 +381,7 @@ Public Class Multiplayer_Form
                         End If
                     Next
                 Case 5 'Mods
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         Dim searchstring As String = ServerDataView.Item(7, i).Value
                         If searchstring.ToLower.Contains(SearchBox.Text.ToLower) Then
                             ServerDataView.ClearSelection()
@@ -379,7 +391,7 @@ Public Class Multiplayer_Form
                         End If
                     Next
                 Case 6 'Ip Address
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         Dim searchstring As String = ServerDataView.Item(11, i).Value
                         If searchstring.ToLower.Contains(SearchBox.Text.ToLower) Then
                             ServerDataView.ClearSelection()
@@ -389,7 +401,7 @@ Public Class Multiplayer_Form
                         End If
                     Next
                 Case 7 'Version
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         Dim searchstring As String = ServerDataView.Item(14, i).Value
                         If searchstring.ToLower.Contains(SearchBox.Text.ToLower) Then
                             ServerDataView.ClearSelection()
@@ -400,7 +412,7 @@ Public Class Multiplayer_Form
                     Next
                 ' Index 0 ("Any") and -1 (typed text) both search every text column.
                 Case Else 'Search All fields
-                    For i = ServerDataView.SelectedRows(0).Index + 1 To ServerDataView.Rows.Count - 1
+                    For i = searchstart To ServerDataView.Rows.Count - 1
                         For j = 3 To 14 'Search the text fields only
                             ' Skips Player Count, Max Players, Game Status, Port and Ping. Country
                             ' (15) lies outside the 3 to 14 range.
@@ -450,7 +462,8 @@ Public Class Multiplayer_Form
 
     Private Sub CountryCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountryCombo.SelectedIndexChanged
         Dim countryabbrs() As String = IO.File.ReadAllLines(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\countryabbr.txt")
-        GlobalDeclarations.f_country = countryabbrs(CountryCombo.SelectedIndex)
+        ' No selection (-1) counts as the first entry, "Any Country".
+        GlobalDeclarations.f_country = countryabbrs(Math.Max(CountryCombo.SelectedIndex, 0))
     End Sub
 
     Private Sub HideFullServersCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HideFullServersCheck.CheckedChanged
@@ -569,45 +582,50 @@ Public Class Multiplayer_Form
         If My.Computer.FileSystem.FileExists(Main_Form.savepath & "\playerslist.xml") Then
             My.Computer.FileSystem.DeleteFile(Main_Form.savepath & "\playerslist.xml")
         End If
-        My.Computer.Network.DownloadFile("http://xmllive.hlsw.org:25000/xml/serverquery/ARMA2/" & ServerDataView.Item(11, ServerDataView.SelectedRows(0).Index).Value & ":" & ServerDataView.Item(12, ServerDataView.SelectedRows(0).Index).Value, Main_Form.savepath & "\playerslist.xml")
+        ' A server that cannot be reached, or answers with bad data, gives a message instead of a list.
+        Try
+            My.Computer.Network.DownloadFile("http://xmllive.hlsw.org:25000/xml/serverquery/ARMA2/" & ServerDataView.Item(11, ServerDataView.SelectedRows(0).Index).Value & ":" & ServerDataView.Item(12, ServerDataView.SelectedRows(0).Index).Value, Main_Form.savepath & "\playerslist.xml")
 
-        Dim playerxml As XmlDocument = New XmlDocument()
-        ' With no resolver, Load does not fetch external DTDs or entities named in the downloaded
-        ' file.
-        playerxml.XmlResolver = Nothing
-        playerxml.Load(Main_Form.savepath & "\playerslist.xml")
-        Dim playernodes As XmlNodeList = playerxml.SelectNodes("/hlsw/serverstatus/players/player")
-        Dim playerentry As XmlNode
-        Dim playerclan As String
-        Dim playername, playerdeaths, playerkills As String
-        PlayersList_Form.PlayerListView.Items.Clear()
-        playerclan = Nothing
-        For Each playerentry In playernodes
-            playername = playerentry.ChildNodes.Item(0).InnerText
-            ' Four children means name, clan, deaths and kills. Otherwise deaths and kills are
-            ' taken as the last two, and no clan is shown.
-            If playerentry.ChildNodes.Count = 4 Then
-                playerclan = playerentry.ChildNodes.Item(playerentry.ChildNodes.Count - 3).InnerText
-            Else
-                playerclan = Nothing
-            End If
-            playerdeaths = playerentry.ChildNodes.Item(playerentry.ChildNodes.Count - 2).InnerText
-            playerkills = playerentry.ChildNodes.Item(playerentry.ChildNodes.Count - 1).InnerText
-            ' Players with an empty name are not listed.
-            If Not playername = Nothing Then
-                Dim addplayer As ListViewItem
-                If Not playerclan = Nothing Then
-                    addplayer = PlayersList_Form.PlayerListView.Items.Add(playername & " [" & playerclan & "]")
+            Dim playerxml As XmlDocument = New XmlDocument()
+            ' With no resolver, Load does not fetch external DTDs or entities named in the downloaded
+            ' file.
+            playerxml.XmlResolver = Nothing
+            playerxml.Load(Main_Form.savepath & "\playerslist.xml")
+            Dim playernodes As XmlNodeList = playerxml.SelectNodes("/hlsw/serverstatus/players/player")
+            Dim playerentry As XmlNode
+            Dim playerclan As String
+            Dim playername, playerdeaths, playerkills As String
+            PlayersList_Form.PlayerListView.Items.Clear()
+            playerclan = Nothing
+            For Each playerentry In playernodes
+                playername = playerentry.ChildNodes.Item(0).InnerText
+                ' Four children means name, clan, deaths and kills. Otherwise deaths and kills are
+                ' taken as the last two, and no clan is shown.
+                If playerentry.ChildNodes.Count = 4 Then
+                    playerclan = playerentry.ChildNodes.Item(playerentry.ChildNodes.Count - 3).InnerText
                 Else
-                    addplayer = PlayersList_Form.PlayerListView.Items.Add(playername)
+                    playerclan = Nothing
                 End If
-                addplayer.SubItems.Add(playerkills)
-                addplayer.SubItems.Add(playerdeaths)
-            End If
-        Next
+                playerdeaths = playerentry.ChildNodes.Item(playerentry.ChildNodes.Count - 2).InnerText
+                playerkills = playerentry.ChildNodes.Item(playerentry.ChildNodes.Count - 1).InnerText
+                ' Players with an empty name are not listed.
+                If Not playername = Nothing Then
+                    Dim addplayer As ListViewItem
+                    If Not playerclan = Nothing Then
+                        addplayer = PlayersList_Form.PlayerListView.Items.Add(playername & " [" & playerclan & "]")
+                    Else
+                        addplayer = PlayersList_Form.PlayerListView.Items.Add(playername)
+                    End If
+                    addplayer.SubItems.Add(playerkills)
+                    addplayer.SubItems.Add(playerdeaths)
+                End If
+            Next
 
-        PlayersList_Form.Text = "Player List - " & ServerDataView.Item(3, ServerDataView.SelectedRows(0).Index).Value
-        PlayersList_Form.Show()
+            PlayersList_Form.Text = "Player List - " & ServerDataView.Item(3, ServerDataView.SelectedRows(0).Index).Value
+            PlayersList_Form.Show()
+        Catch ex As Exception
+            MsgBox("Server Not Available")
+        End Try
     End Sub
 
     ''' <summary>

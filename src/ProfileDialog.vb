@@ -33,9 +33,9 @@ Public Class ProfileDialog
 		ProfileName_Dialog.Text = "New Profile"
 		ProfileName_Dialog.NameBox.Clear()
 	If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-			' A name already in the list is ignored, with no folder created, so each name appears
-			' once.
-			If Not ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) Then
+			' A name already in the list, in any letter case, is ignored, with no folder created, so
+			' each name appears once.
+			If ProfilesBox.FindStringExact(ProfileName_Dialog.NameProp) = ListBox.NoMatches Then
 				ProfilesBox.Items.Add(ProfileName_Dialog.NameProp)
 				My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileName_Dialog.NameProp)
 			End If
@@ -90,7 +90,7 @@ Public Class ProfileDialog
 			ProfileName_Dialog.NameBox.Text = ProfilesBox.SelectedItem
 		End If
 		If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-			If Not ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) Then
+			If ProfilesBox.SelectedIndex >= 0 AndAlso Not ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) Then
 				' RenameDirectory takes only the new folder name, not a full path.
 				My.Computer.FileSystem.RenameDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfilesBox.Items(ProfilesBox.SelectedIndex), ProfileName_Dialog.NameProp)
 				' The item is replaced in place so it keeps its position in the list.
@@ -103,7 +103,7 @@ Public Class ProfileDialog
 		ProfileName_Dialog.NameBox.Clear()
 		If ProfilesBox.SelectedItems.Count > 0 Then
 			If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-				If Not ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) Then
+				If ProfilesBox.FindStringExact(ProfileName_Dialog.NameProp) = ListBox.NoMatches Then
 					Dim sourcePath, destPath As String
 					sourcePath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfilesBox.Items(ProfilesBox.SelectedIndex)
 					destPath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileName_Dialog.NameProp

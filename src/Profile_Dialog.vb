@@ -34,8 +34,9 @@ Public Class Profile_Dialog
         ProfileName_Dialog.Text = "New Profile"
         ProfileName_Dialog.NameBox.Clear()
         If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' Names already listed are ignored, so no folder is created or overwritten.
-            If ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) = False Then
+            ' Names already listed, in any letter case, are ignored, so no folder is created or
+            ' overwritten.
+            If ProfilesBox.FindStringExact(ProfileName_Dialog.NameProp) = ListBox.NoMatches Then
                 ProfilesBox.Items.Add(ProfileName_Dialog.NameProp)
                 My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileName_Dialog.NameProp)
             End If
@@ -111,7 +112,7 @@ Public Class Profile_Dialog
         ProfileName_Dialog.NameBox.Clear()
         If ProfilesBox.SelectedItems.Count > 0 Then
             If ProfileName_Dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If ProfilesBox.Items.Contains(ProfileName_Dialog.NameProp) = False Then
+                If ProfilesBox.FindStringExact(ProfileName_Dialog.NameProp) = ListBox.NoMatches Then
                     Dim source As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfilesBox.Items(ProfilesBox.SelectedIndex)
                     Dim dest As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\" & ProfileName_Dialog.NameProp
                     CopyDirectory(source, dest)

@@ -100,11 +100,30 @@ Public Class AddonTests
         form.OrderDown.PerformClick()
         Dim order = Texts(visible)
         Assert.Equal(last, order(order.Length - 2))
+        visible.SelectedItems.Clear()
+        form.OrderUp.PerformClick()
+        form.OrderDown.PerformClick()
+        Assert.Equal(order, Texts(visible))
 
         form.RefreshToolbarButton.PerformClick()
         Assert.Equal(order, Texts(form.VisibleAddons_lv))
         Assert.Equal(order, Texts(form.AddonsList))
         Assert.Equal({"@oamod"}, Texts(form.HiddenAddons_lv))
+
+        ' Two addons dragged down within a list land after the target, in their order.
+        DragFirstTwoOntoThird(visible)
+        Assert.Equal({order(2), order(0), order(1), order(3)}, Texts(visible))
+        visible.Items.Cast(Of ListViewItem).ToList().ForEach(Sub(i) i.Selected = True)
+        Drop(form.HiddenAddons_lv, New DataObject(visible.SelectedItems), New Point(2, form.HiddenAddons_lv.ClientSize.Height - 2))
+        DragFirstTwoOntoThird(form.HiddenAddons_lv)
+        Assert.Equal({order(0), "@oamod", order(2), order(1), order(3)}, Texts(form.HiddenAddons_lv))
+    End Sub
+
+    Private Shared Sub DragFirstTwoOntoThird(list As ListView)
+        list.SelectedItems.Clear()
+        list.Items(0).Selected = True
+        list.Items(1).Selected = True
+        Drop(list, New DataObject(list.SelectedItems), list.Items(2).Bounds.Location + New Size(5, 5))
     End Sub
 
     Private Shared Sub DropAddons(form As Main_Form, group As TreeNode, ParamArray names() As String)
@@ -133,6 +152,10 @@ Public Class AddonTests
         ARMA2_Launcher.My.Settings.treeviewduplicates = True
         DropAddons(form, second, "@cba")
         Assert.Equal(2, second.Nodes.Count)
+        ' A drop on blank space below the last node, and a group dropped onto its own addon, change nothing.
+        Drop(tree, New DataObject(form.AddonsList.SelectedItems), New Point(3, tree.ClientSize.Height - 3))
+        Drop(tree, New DataObject(second), second.Nodes(0).Bounds.Location + New Size(3, 3))
+        Assert.Equal({"Group 1/1", "Group 2/2"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & "/" & n.Nodes.Count))
 
         tree.Nodes(0).Checked = True
         form.CheckAllToolStripMenuItem.PerformClick()
@@ -154,6 +177,10 @@ Public Class AddonTests
         tree = form.AddonGroupTree
         Assert.Equal({"Group 1|True|@cba", "Group 2|False|@jsrs,@cba"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(g) g.Text & "|" & g.Checked & "|" & String.Join(",", g.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))))
         Assert.Equal("""-mod=@cba"" ", form.TextBox1.Text)
+        ' Beta without a beta path builds the list afresh.
+        form.BetaCheck.Checked = True
+        Assert.Equal("""-mod=@cba"" ", form.TextBox1.Text)
+        form.BetaCheck.Checked = False
 
         tree.SelectedNode = tree.Nodes(0).Nodes(1)
         Raise(tree, "OnKeyDown", New KeyEventArgs(Keys.Delete))
@@ -165,6 +192,20 @@ Public Class AddonTests
             Assert.Single(answers.Seen)
         End Using
         Assert.Equal({"Group 1/0"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & "/" & n.Nodes.Count))
+
+        ' The root stays when the tree is scrolled past it, and nothing happens with no node selected.
+        For i = 1 To 40
+            form.AddGroupToolStripMenuItem.PerformClick()
+        Next
+        tree.SelectedNode = tree.Nodes(0)
+        tree.TopNode = tree.Nodes(0).Nodes(30)
+        Assert.NotSame(tree.Nodes(0), tree.TopNode)
+        Raise(tree, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        form.DeleteToolStripMenuItem.PerformClick()
+        tree.SelectedNode = Nothing
+        Raise(tree, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        form.DeleteToolStripMenuItem.PerformClick()
+        Assert.Equal(41, tree.Nodes(0).Nodes.Count)
     End Sub
 
     ''' <summary>J6: a comment, here on an addon in a subfolder, is saved when its box loses focus and shown again when the addon is selected in the list or the tree.</summary>

@@ -36,7 +36,7 @@ Public Class OnlineTests
         form.TabControl1.SelectedTab = form.Favorites
         Using answers As New Dialogs(Sub(f)
                                          Favourite("", "127.0.0.2", "")(f)
-                                         Favourite("Alpha", "127.0.0.2", "")(f)
+                                         Favourite("Alpha, east", "127.0.0.2", "")(f)
                                      End Sub, Sub(f) f.DialogResult = DialogResult.OK)
             form.AddFavButton.PerformClick()
             Assert.Equal(2, answers.Seen.Count)
@@ -48,12 +48,13 @@ Public Class OnlineTests
         Using New Dialogs(Favourite("Gone", "127.0.0.9", "2303"))
             form.EditSelectedToolStripMenuItem.PerformClick()
         End Using
-        Assert.Equal({"Alpha|127.0.0.2|2302|", "Gone|127.0.0.9|2303|"}, Rows(form.FavoritesList))
+        Assert.Equal({"Alpha, east|127.0.0.2|2302|", "Gone|127.0.0.9|2303|"}, Rows(form.FavoritesList))
         form.RemoveFavButton.PerformClick()
-        Assert.Equal({"Alpha,127.0.0.2,2302,"}, File.ReadAllLines(Path.Combine(form.savepath, "favoriteservers.fsl")))
+        Assert.Equal({"Alpha%2C%20east,127.0.0.2,2302,"}, File.ReadAllLines(Path.Combine(form.savepath, "favoriteservers.fsl")))
 
         form = Reopen()
         form.TabControl1.SelectedTab = form.Favorites
+        Assert.Equal({"Alpha, east|127.0.0.2|2302|"}, Rows(form.FavoritesList))
         form.FavoritesList.Items(0).Selected = True
         Pump(Function() form.FavServerInfo.Items.Count > 0)
         Assert.Equal({"Patrol Ops", "chernarus", "ca;@cba;@acre", "3"}, Rows(form.FavServerInfo).Single().Split("|"c).Take(4))
@@ -79,11 +80,16 @@ Public Class OnlineTests
     Public Sub PlayerListOfAFavourite()
         Dim form = OpenMain()
         form.TabControl1.SelectedTab = form.Favorites
-        Using New Dialogs(Favourite("Alpha", "127.0.0.2", "2302"))
+        Using New Dialogs(Favourite("Alpha", "127.0.0.2", "2302"), Favourite("Gone", "127.0.0.9", "2302"))
+            form.AddFavButton.PerformClick()
             form.AddFavButton.PerformClick()
         End Using
+        ' Alpha is selected while Gone's query still runs: Alpha's info is shown.
+        form.FavoritesList.Items(1).Selected = True
+        form.FavoritesList.Items(1).Selected = False
         form.FavoritesList.Items(0).Selected = True
         Pump(Function() form.FavServerInfo.Items.Count > 0)
+        Assert.Equal("Patrol Ops", form.FavServerInfo.Items(0).Text)
         form.btnPlayerList.PerformClick()
         Dim players = ARMA2_Launcher.My.MyProject.Forms.PlayersList_Form
         Assert.Equal({"Ann|7|3", "Bob [Alpha]|12|1", "Joe [Alpha]|0|0"}, Rows(players.PlayerListView))
@@ -92,6 +98,13 @@ Public Class OnlineTests
         form.GetPlayerListToolStripMenuItem.PerformClick()
         Assert.Equal(3, players.PlayerListView.Items.Count)
         players.Close()
+        ' A server that does not answer gives a message.
+        form.FavoritesList.Items(0).Selected = False
+        form.FavoritesList.Items(1).Selected = True
+        Using answers As New Dialogs(DialogResult.OK)
+            form.btnPlayerList.PerformClick()
+            Assert.Single(answers.Seen)
+        End Using
     End Sub
     Private Shared Function Names(browser As Multiplayer_Form) As String()
         Return browser.ServerDataView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)).ToArray()
@@ -109,6 +122,7 @@ Public Class OnlineTests
         form.TabControl1.SelectedTab = form.Favorites
         form.ServerBrowserButton.PerformClick()
         Dim browser = ARMA2_Launcher.My.MyProject.Forms.Multiplayer_Form
+        Assert.False(browser.RefreshButton.Enabled)
         Pump(Function() browser.RefreshButton.Enabled AndAlso browser.StatusLabel1.Text.StartsWith("Server Count"))
         Assert.Equal({"Alpha Coop", "Bravo Lobby", "Charlie Full"}, Names(browser))
         Assert.Equal("Server Count: 3", browser.StatusLabel1.Text)
@@ -132,6 +146,11 @@ Public Class OnlineTests
         Assert.Equal(" -connect=127.0.0.3 -port=2302 ", form.TextBox1.Text)
         browser.BackToTopButton.PerformClick()
         Assert.Equal(0, browser.ServerDataView.SelectedRows(0).Index)
+        ' With no row selected the search starts at the top.
+        browser.ServerDataView.ClearSelection()
+        browser.SearchButton.PerformClick()
+        Assert.Equal(1, browser.ServerDataView.SelectedRows(0).Index)
+        browser.BackToTopButton.PerformClick()
 
         Using answers As New Dialogs(DialogResult.Yes, DialogResult.OK)
             Raise(browser.ServerDataView, "OnCellDoubleClick", New DataGridViewCellEventArgs(3, 0))
@@ -159,6 +178,7 @@ Public Class OnlineTests
         Assert.All(browser.ServerDataView.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.IsType(Of Integer)(r.Cells(13).Value))
 
         browser.NameBox.Text = "alpha"
+        browser.CountryCombo.SelectedIndex = -1
         Using New Dialogs(Sub(f)
                               CType(f, FilterSet_Dialog).NameBox.Text = "mine"
                               CType(f, FilterSet_Dialog).OK_Button.PerformClick()
@@ -166,12 +186,13 @@ Public Class OnlineTests
             browser.AddFiltersetButton.PerformClick()
         End Using
         Dim saved = Path.Combine(form.savepath, "FilterSets", "mine.fsf")
-        Assert.Equal({"alpha", "0", "0", "False", "False", "", "", "False", "True", "False", "True", "0"}, File.ReadAllLines(saved))
+        Assert.Equal({"alpha", "0", "-1", "False", "False", "", "", "False", "True", "False", "True", "0"}, File.ReadAllLines(saved))
         browser.FilterSetList.SelectedItem = "mine"
         browser.NameBox.Text = "bravo"
         browser.SaveFilterSetButton.PerformClick()
         browser.NameBox.Text = ""
         browser.HideFullServersCheck.Checked = False
+        browser.CountryCombo.SelectedIndex = 1
         Raise(browser.FilterSetList, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("bravo", browser.NameBox.Text)
         Assert.True(browser.HideFullServersCheck.Checked)

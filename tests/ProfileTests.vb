@@ -22,23 +22,38 @@ Public Class ProfileTests
     ''' <summary>J11: Profile_Dialog makes, renames, duplicates and removes profiles, OK switches to the selected one, the drop-down switches directly, and each profile keeps its own options.</summary>
     <Fact>
     Public Sub ProfilesAreManagedAndEachKeepsItsOwnOptions()
-        Dim form = OpenMain(GameExe(NewFolder(), "arma2.exe"))
+        Dim game = NewFolder()
+        Dim form = OpenMain(GameExe(game, "arma2.exe"))
         form.XPCheck.Checked = True
         form.BetaCheck.Checked = True
+        Dim betaexe = GameExe(Path.Combine(game, "beta"), "arma2.exe")
+        form.GamePathDialog.FileName = betaexe
+        form.TabControl1.SelectedTab = form.LaunchOptions
+        Using New Dialogs(Dialogs.Open)
+            form.SelectA2BetaPath_btn.PerformClick()
+        End Using
+        ' "default" names the Default profile's folder, so New and Duplicate add nothing.
+        Dim listed As String() = Nothing
         Using answers As New Dialogs(Sub(f)
                                          Dim d = CType(f, Profile_Dialog)
                                          d.NewButton.PerformClick()
+                                         d.NewButton.PerformClick()
+                                         d.DuplicateButton.PerformClick()
+                                         listed = d.ProfilesBox.Items.Cast(Of String).OrderBy(Function(n) n).ToArray()
                                          d.ProfilesBox.SelectedItem = "Second"
                                          d.OK_Button.PerformClick()
-                                     End Sub, Named("Second"), Sub(f) f.DialogResult = DialogResult.No, Sub(f) f.DialogResult = DialogResult.No)
+                                     End Sub, Named("Second"), Named("default"), Named("DEFAULT"), Sub(f) f.DialogResult = DialogResult.No, Sub(f) f.DialogResult = DialogResult.No)
             form.ProfileToolBarButton.PerformButtonClick()
-            Assert.Equal(4, answers.Seen.Count)
+            Assert.Equal(6, answers.Seen.Count)
         End Using
+        Assert.Equal({"Default", "Second"}, listed)
         Assert.Equal("Second", form.ProfileLabel.Text)
         Assert.False(form.XPCheck.Checked)
         form.WindowCheck.Checked = True
 
         SwitchTo(form, "Default")
+        ' The new profile's options hold no beta path of the profile before it.
+        Assert.DoesNotContain(betaexe, File.ReadAllText(Path.Combine(form.savepath, "..", "Second", "LaunchOptions.xml")))
         Assert.Equal({True, True, False}, {form.XPCheck.Checked, form.BetaCheck.Checked, form.WindowCheck.Checked})
         SwitchTo(form, "Second")
         Assert.Equal("Second", form.ProfileLabel.Text)

@@ -61,6 +61,10 @@ Public Class ToolsTests
         Dim form = OpenMain()
         form.CheckForUpdatesToolStripMenuItem.PerformClick()
         Assert.False(form.UpdateToolStripButton.Visible)
+        ' Versions compare part by part: 1.2.10 is older than 1.3.
+        File.WriteAllText(CurrentVersionFile, "1.2.10.0")
+        form.CheckForUpdatesToolStripMenuItem.PerformClick()
+        Assert.False(form.UpdateToolStripButton.Visible)
 
         File.WriteAllText(CurrentVersionFile, "1.4.0.0")
         form.CheckForUpdatesToolStripMenuItem.PerformClick()
