@@ -192,9 +192,6 @@ Partial Public Class Main_Form
             currentversion = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\Updates\currentversion.cvf")
             My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\Updates\currentversion.cvf")
 
-            appval = Application.ProductVersion.ToString.Replace(".", Nothing)
-            currentval = currentversion.Replace(".", Nothing)
-
             ' Compared part by part, so 1.10 is newer than 1.9.
             If New Version(Application.ProductVersion) < New Version(currentversion) Then
                 UpdateToolStripButton.Visible = True

@@ -51,8 +51,6 @@ Partial Public Class Main_Form
     Public modstring As String
     Public modcount As Integer
     Private currentversion As String
-    Public appval As Integer
-    Public currentval As Integer
 
     'Declare Private variables
     Private mintScrollDirection As Integer
