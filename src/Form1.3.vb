@@ -1,6 +1,0 @@
-Option Explicit On
-
-Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
-End Class
