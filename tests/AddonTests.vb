@@ -38,7 +38,7 @@ Public Class AddonTests
         Raise(target, "OnDragDrop", New DragEventArgs(data, 0, screen.X, screen.Y, DragDropEffects.All, DragDropEffects.Move))
     End Sub
 
-    ''' <summary>J4: the scan fills the library by its rules, additional directories are added once, kept and removed, folders dropped on a directory row are copied there, and selected addons are deleted and all leave the library.</summary>
+    ''' <summary>The scan fills the library by its rules, additional directories are added once, kept and removed, folders dropped on a directory row are copied there, and selected addons are deleted and all leave the library.</summary>
     <Fact>
     Public Sub LibraryScansTheGameAndAdditionalDirectories()
         Dim game As String = Nothing, extra As String = Nothing
@@ -79,7 +79,7 @@ Public Class AddonTests
         Assert.DoesNotContain("@cba", File.ReadAllText(Path.Combine(form.savepath, "Addon_Order.xml")))
     End Sub
 
-    ''' <summary>J4: addons dragged to Hidden and moved Up / Down keep their place and visibility across a rescan; only visible ones are available.</summary>
+    ''' <summary>Addons dragged to Hidden and moved Up / Down keep their place and visibility across a rescan; only visible ones are available.</summary>
     <Fact>
     Public Sub OrderAndVisibilityAreKeptAcrossARescan()
         Dim game As String = Nothing, extra As String = Nothing
@@ -134,7 +134,7 @@ Public Class AddonTests
         Drop(form.AddonGroupTree, New DataObject(form.AddonsList.SelectedItems), group.Bounds.Location + New Size(3, 3))
     End Sub
 
-    ''' <summary>J5: addons dragged into groups (a duplicate only when allowed); groups added, moved, checked and removed (the last one replaced); -mod= holds the checked addons of checked groups in library order, once; the tree comes back at the next start.</summary>
+    ''' <summary>Addons dragged into groups (a duplicate only when allowed); groups added, moved, checked and removed (the last one replaced); -mod= holds the checked addons of checked groups in library order, once; the tree comes back at the next start.</summary>
     <Fact>
     Public Sub GroupsBuildTheModListAndAreKept()
         Dim game As String = Nothing, extra As String = Nothing
@@ -208,7 +208,7 @@ Public Class AddonTests
         Assert.Equal(41, tree.Nodes(0).Nodes.Count)
     End Sub
 
-    ''' <summary>J6: a comment, here on an addon in a subfolder, is saved when its box loses focus and shown again when the addon is selected in the list or the tree.</summary>
+    ''' <summary>A comment, here on an addon in a subfolder, is saved when its box loses focus and shown again when the addon is selected in the list or the tree.</summary>
     <Fact>
     Public Sub CommentsAreSavedPerAddonAndShownAgain()
         Dim game As String = Nothing, extra As String = Nothing

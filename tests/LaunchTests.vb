@@ -21,7 +21,7 @@ Public Class LaunchTests
         Return answers
     End Function
 
-    ''' <summary>J2: the options build the Parameters string, are saved with the profile and come back at the next start.</summary>
+    ''' <summary>The options build the Parameters string, are saved with the profile and come back at the next start.</summary>
     <Fact>
     Public Sub OptionsBuildTheParameterStringAndComeBackAtTheNextStart()
         Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "ArmA 2 Other Profiles", "Bob"))
@@ -64,7 +64,7 @@ Public Class LaunchTests
         Assert.Equal("pw", form.PasswordBox.Text)
     End Sub
 
-    ''' <summary>J2's rule: the -mod prefix for each game version, with beta on and off.</summary>
+    ''' <summary>The -mod prefix for each game version, with beta on and off.</summary>
     <Fact>
     Public Sub ModPrefixFollowsTheGameVersionAndBeta()
         Dim a2 = NewFolder(), oa = NewFolder()
@@ -82,7 +82,7 @@ Public Class LaunchTests
         Assert.Equal("""-mod=" & a2 & ";Expansion;ca"" ", form.TextBox1.Text)
     End Sub
 
-    ''' <summary>J2's rule: -connect and -port only as a pair, the password only with them.</summary>
+    ''' <summary>-connect and -port only as a pair, the password only with them.</summary>
     <Fact>
     Public Sub ConnectNeedsAddressAndPortAndPasswordNeedsBoth()
         Dim form = OpenMain(GameExe(NewFolder(), "arma2.exe"))
@@ -96,7 +96,7 @@ Public Class LaunchTests
         Assert.Equal(" -connect=127.0.0.2 -port=2302 ", form.TextBox1.Text)
     End Sub
 
-    ''' <summary>J3: Start Game starts the fitting external apps, then the game in its folder with the parameters, then hides; the tray's Start waits out the delay; a path chosen after the version is started with its parameters.</summary>
+    ''' <summary>Start Game starts the fitting external apps, then the game in its folder with the parameters, then hides; the tray's Start waits out the delay; a path chosen after the version is started with its parameters.</summary>
     <Fact>
     Public Sub StartGameStartsAppsAndTheGameThenAppliesOnGameStart()
         Dim game = NewFolder(), apps = NewFolder()
@@ -136,7 +136,7 @@ Public Class LaunchTests
         Assert.Equal({"arma2oa.exe", oagame, "-mod=Expansion", "-nosplash"}, Launches(oagame, 1).Single())
     End Sub
 
-    ''' <summary>J3's rules: a cancelled delay starts no game, and a missing executable path gives its message and starts nothing.</summary>
+    ''' <summary>A cancelled delay starts no game, and a missing executable path gives its message and starts nothing.</summary>
     <Fact>
     Public Sub CancelledDelayOrMissingPathStartsNothing()
         Dim game = NewFolder()
@@ -156,7 +156,7 @@ Public Class LaunchTests
         Assert.False(File.Exists(Path.Combine(game, "game.log")))
     End Sub
 
-    ''' <summary>J3's rule: which external apps start in each mode.</summary>
+    ''' <summary>Which external apps start in each mode.</summary>
     <Fact>
     Public Sub ExternalAppsStartByModeAndPlayOnline()
         Dim game = NewFolder(), apps = NewFolder()
@@ -177,7 +177,7 @@ Public Class LaunchTests
         Assert.Equal({"enabled.exe", "enabled.exe", "multi.exe", "single.exe"}, started)
     End Sub
 
-    ''' <summary>J10: external apps are added (description and path required), edited, set to each mode with its icon, deleted, and kept in LaunchOptions.xml.</summary>
+    ''' <summary>External apps are added (description and path required), edited, set to each mode with its icon, deleted, and kept in LaunchOptions.xml.</summary>
     <Fact>
     Public Sub ExternalAppsAreAddedEditedSetAndDeletedAndKept()
         Dim form = OpenMain(GameExe(NewFolder(), "arma2.exe"))
@@ -216,7 +216,7 @@ Public Class LaunchTests
         Assert.Equal("second", form.ExtApps_lv.Items.Cast(Of ListViewItem).Single().Text)
     End Sub
 
-    ''' <summary>J17, J18: the tray toggles the window, Reset Window Position centres it, the size keeps its minimum, and size and position come back.</summary>
+    ''' <summary>The tray toggles the window, Reset Window Position centres it, the size keeps its minimum, and size and position come back.</summary>
     <Fact>
     Public Sub TrayTogglesTheWindowAndSizeAndPositionAreKept()
         Dim form = OpenMain()

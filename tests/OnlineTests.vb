@@ -29,7 +29,7 @@ Public Class OnlineTests
         Return list.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
     End Function
 
-    ''' <summary>J7: favourites are added (required fields, default port), edited and removed and kept; selecting one shows its info; double-click joins with the server's mods, and the clear button restores the tree.</summary>
+    ''' <summary>Favourites are added (required fields, default port), edited and removed and kept; selecting one shows its info; double-click joins with the server's mods, and the clear button restores the tree.</summary>
     <Fact>
     Public Sub FavouritesAreKeptShowTheirServerAndJoinWithItsMods()
         Dim form = OpenWithAddon()
@@ -75,7 +75,7 @@ Public Class OnlineTests
         Assert.Equal(" ", form.TextBox1.Text)
     End Sub
 
-    ''' <summary>J8: the player list of a favourite, from the button and from the context menu.</summary>
+    ''' <summary>The player list of a favourite, from the button and from the context menu.</summary>
     <Fact>
     Public Sub PlayerListOfAFavourite()
         Dim form = OpenMain()
@@ -115,7 +115,7 @@ Public Class OnlineTests
         Pump(Function() browser.RefreshButton.Enabled)
     End Sub
 
-    ''' <summary>J9: the browser lists both games' servers, filters on Refresh, searches a field, goes back to the top, joins, adds a favourite, shows players, refreshes pings and keeps filter sets.</summary>
+    ''' <summary>The browser lists both games' servers, filters on Refresh, searches a field, goes back to the top, joins, adds a favourite, shows players, refreshes pings and keeps filter sets.</summary>
     <Fact>
     Public Sub ServerBrowserListsFiltersJoinsAndKeepsFilterSets()
         Dim form = OpenWithAddon()

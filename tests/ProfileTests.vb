@@ -19,7 +19,7 @@ Public Class ProfileTests
         Raise(form.ProfileToolBarButton, "OnDropDownItemClicked", New ToolStripItemClickedEventArgs(item))
     End Sub
 
-    ''' <summary>J11: Profile_Dialog makes, renames, duplicates and removes profiles, OK switches to the selected one, the drop-down switches directly, and each profile keeps its own options.</summary>
+    ''' <summary>Profile_Dialog makes, renames, duplicates and removes profiles, OK switches to the selected one, the drop-down switches directly, and each profile keeps its own options.</summary>
     <Fact>
     Public Sub ProfilesAreManagedAndEachKeepsItsOwnOptions()
         Dim game = NewFolder()
@@ -81,7 +81,7 @@ Public Class ProfileTests
         Assert.Equal({False, True}, {form.XPCheck.Checked, form.WindowCheck.Checked})
     End Sub
 
-    ''' <summary>J12: Refresh saves the options, then reloads the profile and rescans the addons.</summary>
+    ''' <summary>Refresh saves the options, then reloads the profile and rescans the addons.</summary>
     <Fact>
     Public Sub RefreshSavesThenReloads()
         Dim game = NewFolder()
@@ -94,7 +94,7 @@ Public Class ProfileTests
         Assert.Contains("@later", form.AddonsList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
     End Sub
 
-    ''' <summary>J1: with a previous version's profiles beside the program's folder and no profiles yet, the start offers to migrate them (Yes copies them), and No creates Default.</summary>
+    ''' <summary>With a previous version's profiles beside the program's folder and no profiles yet, the start offers to migrate them (Yes copies them), and No creates Default.</summary>
     <Fact>
     Public Sub FirstStartOffersToMigrateThePreviousVersionsProfiles()
         Dim game = NewFolder()

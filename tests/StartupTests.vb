@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class StartupTests
-    ''' <summary>J1: the first run asks its two questions and creates the Default profile; the next run asks nothing.</summary>
+    ''' <summary>The first run asks its two questions and creates the Default profile; the next run asks nothing.</summary>
     <Fact>
     Public Sub FirstRunCreatesDefaultProfileAndLaterRunsAskNothing()
         CloseMain()

@@ -12,7 +12,7 @@ Public Class ToolsTests
     ''' <summary>The version file of the update site that the web stand-in serves to the tests.</summary>
     Private Shared ReadOnly CurrentVersionFile As String = Path.Combine(Environment.GetEnvironmentVariable("A2L_SITE"), "software", "arma2launcher", "currentversion.cvf")
 
-    ''' <summary>J13: the shortcut holds the chosen executable, the parameters and the game's folder; its folder is remembered; a missing path writes nothing.</summary>
+    ''' <summary>The shortcut holds the chosen executable, the parameters and the game's folder; its folder is remembered; a missing path writes nothing.</summary>
     <Fact>
     Public Sub CreateShortcutWritesTheGameCommandAndRemembersTheFolder()
         Dim game = NewFolder(), links = NewFolder()
@@ -54,7 +54,7 @@ Public Class ToolsTests
         Assert.Single(Directory.GetFiles(links))
     End Sub
 
-    ''' <summary>J14: a newer version on the site offers the update, whose button downloads the installer with the progress dialog; the same version offers nothing.</summary>
+    ''' <summary>A newer version on the site offers the update, whose button downloads the installer with the progress dialog; the same version offers nothing.</summary>
     <Fact>
     Public Sub NewerVersionOffersTheUpdateAndItsButtonDownloadsTheInstaller()
         File.WriteAllText(CurrentVersionFile, "1.3.0.0")
@@ -98,7 +98,7 @@ Public Class ToolsTests
         Assert.False(completed)
     End Sub
 
-    ''' <summary>J15: Allow Duplicate Addons and Check for Updates on Startup toggle their settings, which the next start shows and uses.</summary>
+    ''' <summary>Allow Duplicate Addons and Check for Updates on Startup toggle their settings, which the next start shows and uses.</summary>
     <Fact>
     Public Sub OptionsToggleTheirSettingsAndTheStartUpCheckRuns()
         Dim form = OpenMain()
@@ -118,7 +118,7 @@ Public Class ToolsTests
         Assert.False(form.UpdateToolStripButton.Visible)
     End Sub
 
-    ''' <summary>J16: Saved Data Cleanup lists the version folders, marks the current one and deletes only the checked ones after its warning; About shows the assembly's information.</summary>
+    ''' <summary>Saved Data Cleanup lists the version folders, marks the current one and deletes only the checked ones after its warning; About shows the assembly's information.</summary>
     <Fact>
     Public Sub CleanupDeletesTheCheckedVersionFoldersAndAboutShowsTheProgram()
         Dim form = OpenMain()
