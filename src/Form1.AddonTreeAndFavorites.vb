@@ -18,10 +18,8 @@ Partial Public Class Form1
     Private Sub GroupTree_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles AddonGroupTree.DragDrop
         Dim ClientPoint As Point
         ClientPoint = New Point
-        Dim TypeConvert As String
-        TypeConvert = ""
         Dim sNodeText As String
-        sNodeText = e.Data.GetData(TypeConvert.GetType)
+        sNodeText = e.Data.GetData(GetType(String))
         Dim DragNode As New TreeNode(sNodeText) 'New Node variable to hold the incoming drag
         Dim myNode As TreeNode
         ClientPoint.X = e.X 'Convert the screen x-coordinate to the Client x-coordinate
@@ -83,13 +81,11 @@ Partial Public Class Form1
     Private Sub AddonGroupTree_ItemDrag(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles AddonGroupTree.ItemDrag
         Try
 
-            Dim trv As New TreeNode
             Dim startindex As Integer
             If e.Item.Tag.ToString = "Y" Then
                 Exit Sub
             End If
             strTrvItem = e.Item.ToString
-            trv.Text = e.Item.ToString
             startindex = strTrvItem.IndexOf(":")
             If startindex > 0 Then
                 strTrvItem = strTrvItem.Remove(0, startindex + 2)
@@ -320,7 +316,7 @@ Partial Public Class Form1
 
     Private Sub MoveUpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveUpToolStripMenuItem.Click
         Dim curplace As Integer
-        Dim tnsource As New TreeNode
+        Dim tnsource As TreeNode
         Dim grp As Integer
         If AddonGroupTree.SelectedNode Is Nothing Then Exit Sub
         curplace = Me.AddonGroupTree.SelectedNode.Index
@@ -344,7 +340,7 @@ Partial Public Class Form1
 
     Private Sub MoveDownToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveDownToolStripMenuItem.Click
         Dim curplace As Integer
-        Dim tnsource As New TreeNode
+        Dim tnsource As TreeNode
         Dim grp As Integer
         If AddonGroupTree.SelectedNode Is Nothing Then Exit Sub
         curplace = Me.AddonGroupTree.SelectedNode.Index

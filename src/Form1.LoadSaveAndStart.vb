@@ -84,13 +84,13 @@ Partial Public Class Form1
             ' The .ckd file holds one True/False per line in tree order: a group, then each of its
             ' addons, then the next group. It must match the order savedata writes and the tree
             ' just loaded; fewer lines than nodes throws.
-            Dim evalstring As Integer = 0
+            Dim checkedindex As Integer = 0
             For index = 0 To AddonGroupTree.Nodes.Count - 1
-                AddonGroupTree.Nodes(index).Checked = CType(checkedlist(evalstring), Boolean)
-                evalstring += 1
+                AddonGroupTree.Nodes(index).Checked = CType(checkedlist(checkedindex), Boolean)
+                checkedindex += 1
                 For index2 = 0 To AddonGroupTree.Nodes(index).Nodes.Count - 1
-                    AddonGroupTree.Nodes(index).Nodes(index2).Checked = CType(checkedlist(evalstring), Boolean)
-                    evalstring += 1
+                    AddonGroupTree.Nodes(index).Nodes(index2).Checked = CType(checkedlist(checkedindex), Boolean)
+                    checkedindex += 1
                 Next
             Next
         End If

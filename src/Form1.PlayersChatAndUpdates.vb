@@ -78,20 +78,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Vent_Launch()
-        Dim ventstringl As String
+        Dim ventstring As String
         If Not VentPathBox.Text = Nothing And My.Computer.FileSystem.FileExists(VentPathBox.Text) Then
-            ventstringl = "ventrilo://"
-            ventstringl = ventstringl & VentServerBox.Text & ":" & VentPortBox.Text & "/servername=" & VentServerNameBox.Text
+            ventstring = "ventrilo://"
+            ventstring = ventstring & VentServerBox.Text & ":" & VentPortBox.Text & "/servername=" & VentServerNameBox.Text
             If Not VentPassBox.Text = Nothing Then
-                ventstringl = ventstringl + "&serverpassword=" & VentPassBox.Text
+                ventstring = ventstring + "&serverpassword=" & VentPassBox.Text
             End If
             If Not VentChanBox.Text = Nothing Then
-                ventstringl = ventstringl + "&channelname=" & VentChanBox.Text
+                ventstring = ventstring + "&channelname=" & VentChanBox.Text
             End If
             If Not VentChanPassBox.Text = Nothing Then
-                ventstringl = ventstringl + "&channelpassword=" & VentChanPassBox.Text
+                ventstring = ventstring + "&channelpassword=" & VentChanPassBox.Text
             End If
-            System.Diagnostics.Process.Start(ventstringl)
+            System.Diagnostics.Process.Start(ventstring)
         End If
     End Sub
     Private Sub TS_Launch()

@@ -277,15 +277,15 @@ Module GlobalModule
 
         ' Removal iterates over this copy because removing items from AddonOrderList while
         ' indexing it would skip entries.
-        Dim des As New Collections.ObjectModel.Collection(Of String)
+        Dim orderitems As New Collections.ObjectModel.Collection(Of String)
         For i = 0 To Form1.AddonOrderList.Items.Count - 1
-            des.Add(Form1.AddonOrderList.Items(i))
+            orderitems.Add(Form1.AddonOrderList.Items(i))
         Next
 
-        For i = 0 To des.Count - 1
-            With des
-                If Form1.AddonsList.Items.Contains(des.Item(i)) = False Then
-                    Form1.AddonOrderList.Items.Remove(des.Item(i))
+        For i = 0 To orderitems.Count - 1
+            With orderitems
+                If Form1.AddonsList.Items.Contains(orderitems.Item(i)) = False Then
+                    Form1.AddonOrderList.Items.Remove(orderitems.Item(i))
                 End If
             End With
 
@@ -348,16 +348,16 @@ Module GlobalModule
 
     Sub populate_profilecombo()
         Form1.ProfileCombo.Items.Clear()
-        Dim diarfiles As Collections.ObjectModel.ReadOnlyCollection(Of String)
-        Dim diarprofiles As Collections.ObjectModel.ReadOnlyCollection(Of String)
+        Dim profilefiles As Collections.ObjectModel.ReadOnlyCollection(Of String)
+        Dim profilefolders As Collections.ObjectModel.ReadOnlyCollection(Of String)
         Dim profilename As String = Nothing
         ' The name of every .arma2profile file is assigned in turn, so only the last one found is
         ' added.
         If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\ArmA 2") = True Then
-            diarfiles = My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\ArmA 2")
-            For Each avalue As String In diarfiles
-                If System.IO.Path.GetExtension(avalue).ToLower = ".arma2profile" Then
-                    profilename = System.IO.Path.GetFileNameWithoutExtension(avalue)
+            profilefiles = My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\ArmA 2")
+            For Each foundfile As String In profilefiles
+                If System.IO.Path.GetExtension(foundfile).ToLower = ".arma2profile" Then
+                    profilename = System.IO.Path.GetFileNameWithoutExtension(foundfile)
                 End If
             Next
             If profilename <> Nothing Then
@@ -365,13 +365,13 @@ Module GlobalModule
             End If
         End If
         If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\ArmA 2 Other Profiles") = True Then
-            diarprofiles = My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\ArmA 2 Other Profiles")
-            If diarprofiles.Count > 0 Then
-                For Each avalue As String In diarprofiles
+            profilefolders = My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\ArmA 2 Other Profiles")
+            If profilefolders.Count > 0 Then
+                For Each folder As String In profilefolders
                     ' Each subfolder name is URL-decoded and everything up to the last backslash
                     ' is removed. For example, a folder named Second%20Player is listed as Second
                     ' Player.
-                    Form1.ProfileCombo.Items.Add(UrlDecode(avalue).Remove(0, avalue.LastIndexOf("\") + 1))
+                    Form1.ProfileCombo.Items.Add(UrlDecode(folder).Remove(0, folder.LastIndexOf("\") + 1))
                 Next
             End If
         End If

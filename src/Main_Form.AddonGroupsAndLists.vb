@@ -178,7 +178,7 @@ Partial Public Class Main_Form
 
     Private Sub MoveUpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveUpToolStripMenuItem.Click
         Dim newNodeIndex As Integer
-        Dim newNode As New TreeNode
+        Dim newNode As TreeNode
 
         ' The index is captured before the node is removed, because removing it shifts its
         ' siblings. The node then goes back one slot higher, so index 2 becomes 1.
@@ -207,7 +207,7 @@ Partial Public Class Main_Form
 
     Private Sub MoveDownToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveDownToolStripMenuItem.Click
         Dim newNodeIndex As Integer
-        Dim newNode As New TreeNode
+        Dim newNode As TreeNode
 
         ' As in MoveUp, the index is taken before removal. The node goes back one slot lower, so
         ' index 2 becomes 3.
@@ -265,7 +265,7 @@ Partial Public Class Main_Form
         For Each Item As ListViewItem In dragedItems
 
             'Get the item to drag to (at the Drop Point); each later item goes after the one placed before it
-            If InsertOffset = 0 Then dragToItem = DirectCast(sender, ListView).GetItemAt(destinationX, destinationY)
+            If InsertOffset = 0 Then dragToItem = lv.GetItemAt(destinationX, destinationY)
 
             'Place the Draged Item inn the Destination ListView
             If Not dragToItem Is Nothing Then
@@ -404,7 +404,7 @@ Partial Public Class Main_Form
         For Each Item As ListViewItem In dragedItems
 
             'Get the item to drag to (at the Drop Point); each later item goes after the one placed before it
-            If InsertOffset = 0 Then dragToItem = DirectCast(sender, ListView).GetItemAt(destinationX, destinationY)
+            If InsertOffset = 0 Then dragToItem = lv.GetItemAt(destinationX, destinationY)
 
             'Place the Draged Item inn the Destination ListView
             If Not dragToItem Is Nothing Then

@@ -262,9 +262,7 @@ Partial Public Class Main_Form
                 ' text holds at least one ";", e.g. "ca;beta;@mymod".
                 If FavServerInfo.Items(0).SubItems(2).Text.Contains(";") = True Then
                     Dim servermodscount As Integer
-                    Dim homestring As String
-                    homestring = FavServerInfo.Items(0).SubItems(2).Text
-                    servermods = homestring.Split(";")
+                    servermods = FavServerInfo.Items(0).SubItems(2).Text.Split(";")
                     If MsgBox("Activate Server Mods?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         For servermodscount = 0 To servermods.Length - 1 Step 1
                             ' "ca" and "beta" are never checked against the addon list. In the
@@ -641,7 +639,7 @@ Partial Public Class Main_Form
         If Shortcut_Dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The current modstring becomes the shortcut's arguments, so the shortcut launches
             ' with the options shown at the time.
-            Dim shortcutmade As Boolean = CreateShortCutOnDesktop(Shortcut_Dialog.ShortCutLocBox.Text, Shortcut_Dialog.ShortcutNameBox.Text, shortcutexe, modstring, shortcutdirectory)
+            CreateShortCutOnDesktop(Shortcut_Dialog.ShortCutLocBox.Text, Shortcut_Dialog.ShortcutNameBox.Text, shortcutexe, modstring, shortcutdirectory)
         End If
     End Sub
 

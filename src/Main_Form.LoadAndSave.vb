@@ -348,8 +348,7 @@ Partial Public Class Main_Form
                 ' because Visible is read first.
                 If VisibleAddons_lv.Items.ContainsKey(node.GetAttribute("Path")) = False And HiddenAddons_lv.Items.ContainsKey(node.GetAttribute("Path")) = False Then
                     'ADD
-                    Dim addon As New ListViewItem
-                    addon = VisibleAddons_lv.Items.Add(node.InnerText)
+                    Dim addon As ListViewItem = VisibleAddons_lv.Items.Add(node.InnerText)
                     addon.Name = node.GetAttribute("Path")
                     addon.Tag = node.GetAttribute("Path")
                     ' The second column shows the folder that holds the addon path.
@@ -364,8 +363,7 @@ Partial Public Class Main_Form
             For Each node As XmlElement In element.ChildNodes.Item(1).ChildNodes
                 If VisibleAddons_lv.Items.ContainsKey(node.GetAttribute("Path")) = False And HiddenAddons_lv.Items.ContainsKey(node.GetAttribute("Path")) = False Then
                     'ADD
-                    Dim addon2 As New ListViewItem
-                    addon2 = HiddenAddons_lv.Items.Add(node.InnerText)
+                    Dim addon2 As ListViewItem = HiddenAddons_lv.Items.Add(node.InnerText)
                     addon2.Name = node.GetAttribute("Path")
                     addon2.Tag = node.GetAttribute("Path")
                     addon2.SubItems.Add(IO.Path.GetDirectoryName(node.GetAttribute("Path")))
@@ -386,7 +384,7 @@ Partial Public Class Main_Form
     Private Function Load_Option(ByVal XML_Element As XmlElement, ByVal Option_TagName As String) As String
         Try
             ' GetElementsByTagName searches all descendants, and only the first match is used.
-            Load_Option = CStr(XML_Element.GetElementsByTagName(Option_TagName)(0).InnerText)
+            Load_Option = XML_Element.GetElementsByTagName(Option_TagName)(0).InnerText
         Catch ex As Exception
             Load_Option = Nothing
         End Try
@@ -498,9 +496,9 @@ Partial Public Class Main_Form
                 ' One addon directory per line. An empty line still becomes an empty item.
                 ADLArray = System.IO.File.ReadAllLines(savepath & "\addondirs.aad") 'Each line of the file becomes one array element.
                 For i = 0 To ADLArray.Length - 1
-                    Dim dirampath As ListViewItem = .AddonDirList.Items.Add(ADLArray(i))
+                    Dim dirListItem As ListViewItem = .AddonDirList.Items.Add(ADLArray(i))
                     ' Name holds the path so the list can be looked up by key.
-                    dirampath.Name = ADLArray(i)
+                    dirListItem.Name = ADLArray(i)
                 Next
             End If
             .FavoritesList.Items.Clear()
@@ -511,11 +509,11 @@ Partial Public Class Main_Form
                     ' Each favourite line needs at least four comma-separated fields, or the index
                     ' below throws uncaught. For example, "a,b,c,d,e" keeps a to d and drops e. The
                     ' fields are percent-encoded, so a comma inside a field does not split it.
-                    Dim FavArray2 As String() = Array.ConvertAll(FavArray(i).Split(","), Function(field) Uri.UnescapeDataString(field))
-                    Dim favoriteitem As ListViewItem = .FavoritesList.Items.Add(FavArray2(0))
-                    favoriteitem.SubItems.Add(FavArray2(1))
-                    favoriteitem.SubItems.Add(FavArray2(2))
-                    favoriteitem.SubItems.Add(FavArray2(3))
+                    Dim favfields As String() = Array.ConvertAll(FavArray(i).Split(","), Function(field) Uri.UnescapeDataString(field))
+                    Dim favoriteitem As ListViewItem = .FavoritesList.Items.Add(favfields(0))
+                    favoriteitem.SubItems.Add(favfields(1))
+                    favoriteitem.SubItems.Add(favfields(2))
+                    favoriteitem.SubItems.Add(favfields(3))
                 Next
             End If
         End With

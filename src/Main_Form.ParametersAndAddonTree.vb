@@ -472,7 +472,7 @@ Partial Public Class Main_Form
         For i As Integer = 0 To sFormats.Length - 1
             sFormat += sFormats(i)
         Next
-        Dim DraggedNode As New TreeNode()
+        Dim DraggedNode As TreeNode
         If sFormat.ToLower.Contains("treenode") = True Then
             DraggedNode = CType(e.Data.GetData(GetType(System.Windows.Forms.TreeNode)), TreeNode)
             MoveNodeinTree(DraggedNode, TargetNode, e)
@@ -487,8 +487,8 @@ Partial Public Class Main_Form
                 ' Each selected library item becomes a new addon node. Name is the display text
                 ' and Tag is the path.
                 DraggedNode = New TreeNode(names(i))
-                DraggedNode.Name = names(i).ToString
-                DraggedNode.Tag = paths(i).ToString
+                DraggedNode.Name = names(i)
+                DraggedNode.Tag = paths(i)
                 DraggedNode.ImageKey = "brick.png"
                 DraggedNode.SelectedImageKey = "brick.png"
                 AddNodetoTree(DraggedNode, TargetNode, e)

@@ -125,21 +125,20 @@ Partial Public Class Main_Form
             Dim yesno As MsgBoxResult
             ' Each subfolder is taken to be one launcher version. At least two are needed, and the
             ' one before last in name order is treated as the previous version.
-            Dim directori As New ReadOnlyCollection(Of String)(My.Computer.FileSystem.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Example Studio\ArmA II Launcher", FileIO.SearchOption.SearchTopLevelOnly).OrderBy(Function(d) d).ToList())
-            If directori.Count > 1 Then
-                Dim latestversion As String = directori(directori.Count - 2).Remove(0, directori(directori.Count - 2).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
+            Dim versiondirs As New ReadOnlyCollection(Of String)(My.Computer.FileSystem.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Example Studio\ArmA II Launcher", FileIO.SearchOption.SearchTopLevelOnly).OrderBy(Function(d) d).ToList())
+            If versiondirs.Count > 1 Then
+                Dim latestversion As String = versiondirs(versiondirs.Count - 2).Remove(0, versiondirs(versiondirs.Count - 2).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                 If CInt(latestversion.Replace(".", "")) >= 1210 Then
                     ' When the version is below the threshold, nothing is created here. The
                     ' profile check below then creates Profiles\Default.
                     yesno = MsgBox("Migrate profiles from previous version? (v" & latestversion & ")", MsgBoxStyle.YesNo)
                     If yesno = MsgBoxResult.Yes Then
-                        My.Computer.FileSystem.CopyDirectory(directori(directori.Count - 2) & "\Profiles", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles")
-                        Dim direct As New ReadOnlyCollection(Of String)(My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles", FileIO.SearchOption.SearchTopLevelOnly).OrderBy(Function(d) d).ToList())
+                        My.Computer.FileSystem.CopyDirectory(versiondirs(versiondirs.Count - 2) & "\Profiles", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles")
+                        Dim profiledirs As New ReadOnlyCollection(Of String)(My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles", FileIO.SearchOption.SearchTopLevelOnly).OrderBy(Function(d) d).ToList())
                         ' The first copied profile folder in name order becomes the active one, for example
                         ' "...\Profiles\Main" gives "Main".
-                        Dim parts As String() = direct(0).Split(IO.Path.DirectorySeparatorChar)
-                        Dim pnr As Integer = parts.Length
-                        My.Settings.profilename = parts(pnr - 1)
+                        Dim parts As String() = profiledirs(0).Split(IO.Path.DirectorySeparatorChar)
+                        My.Settings.profilename = parts(parts.Length - 1)
                     Else
                         My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles")
                         My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Profiles\Default")
