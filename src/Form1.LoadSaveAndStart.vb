@@ -147,10 +147,10 @@ Partial Public Class Form1
         ' XDocument.Load.
         My.Computer.FileSystem.WriteAllText(listxmlfile, "<Groups>" & ControlChars.NewLine, False)
         For index1 = 0 To AddonGroupTree.Nodes.Count - 1
-            My.Computer.FileSystem.WriteAllText(listxmlfile, ControlChars.Tab & "<Group name=" & Chr(34) & System.Security.SecurityElement.Escape(AddonGroupTree.Nodes(index1).Text) & Chr(34) & ">" & ControlChars.NewLine, True)
+            My.Computer.FileSystem.WriteAllText(listxmlfile, ControlChars.Tab & "<Group name=" & ControlChars.Quote & System.Security.SecurityElement.Escape(AddonGroupTree.Nodes(index1).Text) & ControlChars.Quote & ">" & ControlChars.NewLine, True)
             My.Computer.FileSystem.WriteAllText(listxmlfile, ControlChars.Tab & ControlChars.Tab & "<Addons>" & ControlChars.NewLine, True)
             For index2 = 0 To AddonGroupTree.Nodes(index1).Nodes.Count - 1
-                My.Computer.FileSystem.WriteAllText(listxmlfile, ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & "<Addon name=" & Chr(34) & System.Security.SecurityElement.Escape(AddonGroupTree.Nodes(index1).Nodes(index2).Text) & Chr(34) & "/>" & ControlChars.NewLine, True)
+                My.Computer.FileSystem.WriteAllText(listxmlfile, ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & "<Addon name=" & ControlChars.Quote & System.Security.SecurityElement.Escape(AddonGroupTree.Nodes(index1).Nodes(index2).Text) & ControlChars.Quote & "/>" & ControlChars.NewLine, True)
             Next
             My.Computer.FileSystem.WriteAllText(listxmlfile, ControlChars.Tab & ControlChars.Tab & "</Addons>" & ControlChars.NewLine, True)
             My.Computer.FileSystem.WriteAllText(listxmlfile, ControlChars.Tab & "</Group>" & ControlChars.NewLine, True)
@@ -266,7 +266,7 @@ Partial Public Class Form1
 
         If ProfileCheck.Checked = True Then
             ' The quotes keep the whole -name argument together when the profile name has spaces.
-            modstring = modstring + " " & Chr(34) & "-name=" & ProfileCombo.SelectedItem & Chr(34)
+            modstring = modstring + " " & ControlChars.Quote & "-name=" & ProfileCombo.SelectedItem & ControlChars.Quote
         End If
         If SplashCheck.Checked = True Then
             modstring = modstring & " -nosplash"

@@ -20,17 +20,17 @@ Partial Public Class Main_Form
                     If BetaCheck.Checked = True Then
                         If A2BetaPath_tb.Text = String.Empty Then
                             ' Without a beta path the list starts empty, as without beta.
-                            modstring = Chr(34) + "-mod="
+                            modstring = ControlChars.Quote + "-mod="
                         Else
                             ' The opening quote keeps paths with spaces inside one argument; it is
                             ' closed after the list is complete.
-                            modstring = Chr(34) + "-mod=beta" + ";"
+                            modstring = ControlChars.Quote + "-mod=beta" + ";"
                             modcount = 1
                         End If
                     ElseIf AddonGroupTree.Nodes(0).Checked = True Then
                         ' This starts the list with no entries and modcount at 0, so it only
                         ' survives if at least one addon is added below.
-                        modstring = Chr(34) + "-mod="
+                        modstring = ControlChars.Quote + "-mod="
                     Else
                         modstring = String.Empty
                     End If
@@ -41,13 +41,13 @@ Partial Public Class Main_Form
                 Else
                     If BetaCheck.Checked = True Then
                         If OABetaPath_tb.Text = String.Empty Then
-                            modstring = Chr(34) + "-mod="
+                            modstring = ControlChars.Quote + "-mod="
                         Else
-                            modstring = Chr(34) + "-mod=Expansion\beta;Expansion\beta\Expansion" + ";"
+                            modstring = ControlChars.Quote + "-mod=Expansion\beta;Expansion\beta\Expansion" + ";"
                             modcount = 2
                         End If
                     Else
-                        modstring = Chr(34) + "-mod=Expansion" + ";"
+                        modstring = ControlChars.Quote + "-mod=Expansion" + ";"
                         modcount = 1
                     End If
                 End If
@@ -57,13 +57,13 @@ Partial Public Class Main_Form
                 Else
                     If BetaCheck.Checked = True Then
                         If OABetaPath_tb.Text = String.Empty Then
-                            modstring = Chr(34) + "-mod="
+                            modstring = ControlChars.Quote + "-mod="
                         Else
-                            modstring = Chr(34) + "-mod=" + IO.Path.GetDirectoryName(A2Path_tb.Text) + ";" + "Expansion" + ";" + "ca" + ";" + "Expansion\beta" + ";" + "Expansion\beta\Expansion" + ";"
+                            modstring = ControlChars.Quote + "-mod=" + IO.Path.GetDirectoryName(A2Path_tb.Text) + ";" + "Expansion" + ";" + "ca" + ";" + "Expansion\beta" + ";" + "Expansion\beta\Expansion" + ";"
                             modcount = 3
                         End If
                     Else
-                        modstring = Chr(34) + "-mod=" + IO.Path.GetDirectoryName(A2Path_tb.Text) + ";" + "Expansion" + ";" + "ca" + ";"
+                        modstring = ControlChars.Quote + "-mod=" + IO.Path.GetDirectoryName(A2Path_tb.Text) + ";" + "Expansion" + ";" + "ca" + ";"
                         modcount = 2
                     End If
                 End If
@@ -126,7 +126,7 @@ Partial Public Class Main_Form
         If modcount > 0 Then
             ' Trim drops the separator left by the last entry, then the closing quote is added.
             ' Example: "-mod=beta;@cba; becomes "-mod=beta;@cba".
-            modstring = modstring.Trim(";") + Chr(34)
+            modstring = modstring.Trim(";") + ControlChars.Quote
         Else
             modstring = String.Empty
         End If
@@ -135,7 +135,7 @@ Partial Public Class Main_Form
 
         If ProfileCheck.Checked = True Then
             ' Quoted so a profile name with spaces stays one argument.
-            modstring += " " + Chr(34) + "-name=" & ProfileCombo.SelectedItem & Chr(34)
+            modstring += " " + ControlChars.Quote + "-name=" & ProfileCombo.SelectedItem & ControlChars.Quote
         End If
         If SplashCheck.Checked = True Then
             modstring += " " + "-nosplash"

@@ -65,7 +65,7 @@ Public Class Multiplayer_Form
         ' Output goes to a file under savepath that is read back and deleted below. The -X field
         ' order fixes every serverparams index used in ParseWorker_DoWork, so adding, removing or
         ' reordering a field shifts all of them.
-        list.StartInfo.Arguments = "-n arma2pc -X \gamever\hostname\mapname\gametype\numplayers\numteams\maxplayers\gamemode\timelimit\password\param1\param2\currentVersion\requiredVersion\mod\equalModRequired\gameState\dedicated\platform\language\difficulty\mission\country -o " & Chr(34) & A2readout & Chr(34)
+        list.StartInfo.Arguments = "-n arma2pc -X \gamever\hostname\mapname\gametype\numplayers\numteams\maxplayers\gamemode\timelimit\password\param1\param2\currentVersion\requiredVersion\mod\equalModRequired\gameState\dedicated\platform\language\difficulty\mission\country -o " & ControlChars.Quote & A2readout & ControlChars.Quote
         list.Start()
         ' Spins until gslist exits so the output file is complete before it is read.
         Do Until list.HasExited
@@ -76,7 +76,7 @@ Public Class Multiplayer_Form
         list.StartInfo.FileName = gslistpath & "\External Applications\gslist.exe"
         ' Same field list as the first query; both lists are parsed with the same indices, so the
         ' two argument strings must stay identical apart from -n and -o.
-        list.StartInfo.Arguments = "-n arma2oapc -X \gamever\hostname\mapname\gametype\numplayers\numteams\maxplayers\gamemode\timelimit\password\param1\param2\currentVersion\requiredVersion\mod\equalModRequired\gameState\dedicated\platform\language\difficulty\mission\country -o " & Chr(34) & OAreadout & Chr(34)
+        list.StartInfo.Arguments = "-n arma2oapc -X \gamever\hostname\mapname\gametype\numplayers\numteams\maxplayers\gamemode\timelimit\password\param1\param2\currentVersion\requiredVersion\mod\equalModRequired\gameState\dedicated\platform\language\difficulty\mission\country -o " & ControlChars.Quote & OAreadout & ControlChars.Quote
         list.Start()
         Do Until list.HasExited
         Loop
