@@ -517,7 +517,7 @@ Partial Public Class Main_Form
         Update_ParameterString()
     End Sub
 
-    Private Sub SelGamePathButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectA2Path_btn.Click
+    Private Sub SelectA2Path_btn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectA2Path_btn.Click
         If GamePathDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             a2exepath = GamePathDialog.FileName
             A2Path_tb.Text = a2exepath
@@ -525,7 +525,7 @@ Partial Public Class Main_Form
         End If
     End Sub
 
-    Private Sub SelBetaPathButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectA2BetaPath_btn.Click
+    Private Sub SelectA2BetaPath_btn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectA2BetaPath_btn.Click
         If GamePathDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             a2betapath = GamePathDialog.FileName
             A2BetaPath_tb.Text = a2betapath

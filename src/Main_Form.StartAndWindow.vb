@@ -174,7 +174,7 @@ Partial Public Class Main_Form
     ''' <summary>
     ''' Only the position is saved here. Size is saved on ResizeEnd.
     ''' </summary>
-    Private Sub Form1_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub MainForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         ' A minimized window sits off screen, so its normal position is kept instead.
         Dim winbounds As Rectangle = If(WindowState = FormWindowState.Minimized, RestoreBounds, Bounds)
         My.Settings.winposx = winbounds.X
@@ -183,7 +183,7 @@ Partial Public Class Main_Form
         SaveTreeViewToXMLFile(savepath & "\Addon_Structure.xml")
     End Sub
 
-    Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub MainForm_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         ' The minimum size is enforced only when a resize ends, not while dragging.
         If Width < 494 Then
             Width = 494

@@ -280,8 +280,7 @@ Partial Public Class Main_Form
         If extapp_dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             With extapp_dlg
                 If .Description_tb.Text <> Nothing AndAlso .Path_tb.Text <> Nothing Then
-                    Dim extapp_item As New ListViewItem
-                    extapp_item = ExtApps_lv.Items.Add(.Description_tb.Text)
+                    Dim extapp_item As ListViewItem = ExtApps_lv.Items.Add(.Description_tb.Text)
                     extapp_item.SubItems.Add(.Path_tb.Text)
                     extapp_item.SubItems.Add(.Parameters_tb.Text)
                     Select Case .Startup_combo.SelectedItem

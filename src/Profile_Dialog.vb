@@ -127,43 +127,43 @@ Public Class Profile_Dialog
     ''' parent must already exist.
     ''' </summary>
     Public Sub CopyDirectory(ByVal SourcePath As String, ByVal DestPath As String, Optional ByVal Overwrite As Boolean = False)
-        Dim Di As New System.IO.DirectoryInfo(SourcePath)
-        Dim Df As New System.IO.DirectoryInfo(DestPath)
+        Dim SourceDir As New System.IO.DirectoryInfo(SourcePath)
+        Dim DestDir As New System.IO.DirectoryInfo(DestPath)
         'If the source directory exists, then
-        If Di.Exists Then
+        If SourceDir.Exists Then
             'Check if the parent of the destination directory exists
-            If Df.Parent.Exists Then
+            If DestDir.Parent.Exists Then
                 'Try to create the directory.
-                If Not Df.Exists Then
-                    Df.Create()
+                If Not DestDir.Exists Then
+                    DestDir.Create()
                 End If
                 'Now loop through
-                For Each fi As System.IO.FileInfo In Di.GetFiles
+                For Each fi As System.IO.FileInfo In SourceDir.GetFiles
                     ' Without Overwrite, files already at the destination are kept as they are.
                     If Overwrite Then
                         'Allow overwrite
-                        fi.CopyTo(System.IO.Path.Combine(Df.FullName, fi.Name), True)
+                        fi.CopyTo(System.IO.Path.Combine(DestDir.FullName, fi.Name), True)
                     Else
                         'overwrite is false; check if the file already exists
-                        If Not System.IO.File.Exists(System.IO.Path.Combine(Df.FullName, fi.Name)) Then
+                        If Not System.IO.File.Exists(System.IO.Path.Combine(DestDir.FullName, fi.Name)) Then
                             ' Each subfolder's parent was created just above, so the parent check
                             ' holds when recursing.
-                            fi.CopyTo(System.IO.Path.Combine(Df.FullName, fi.Name), False)
+                            fi.CopyTo(System.IO.Path.Combine(DestDir.FullName, fi.Name), False)
                         End If
                     End If
                 Next
                 'Copy subdir
-                For Each di2 As System.IO.DirectoryInfo In Di.GetDirectories
+                For Each SubDir As System.IO.DirectoryInfo In SourceDir.GetDirectories
                     'recursion- subs that call themselves
-                    CopyDirectory(di2.FullName, System.IO.Path.Combine(Df.FullName, di2.Name), Overwrite)
+                    CopyDirectory(SubDir.FullName, System.IO.Path.Combine(DestDir.FullName, SubDir.Name), Overwrite)
                 Next
             Else
                 'Could not find the parent of the destination directory
-                Throw New System.IO.DirectoryNotFoundException("Destination directory does not exist: " & Df.Parent.FullName)
+                Throw New System.IO.DirectoryNotFoundException("Destination directory does not exist: " & DestDir.Parent.FullName)
             End If
         Else
             'Could not find the source directory
-            Throw New System.IO.DirectoryNotFoundException("Source directory does not exist: " & Di.FullName)
+            Throw New System.IO.DirectoryNotFoundException("Source directory does not exist: " & SourceDir.FullName)
         End If
     End Sub
 End Class
